@@ -1,0 +1,53 @@
+Partial Class Form1
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ToolStripContainer1 As System.Windows.Forms.ToolStripContainer
+    Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents ListBox1 As ListBox
+    Friend WithEvents PictureBox1 As PictureBox
+    Friend WithEvents ToolStrip1 As ToolStrip
+    Friend WithEvents ToolStripButton10 As ToolStripButton
+    Friend WithEvents ToolStripButton11 As ToolStripButton
+    Friend WithEvents ToolStripButton12 As ToolStripButton
+    Friend WithEvents ToolStripSeparator5 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator6 As ToolStripSeparator
+    Friend WithEvents ToolStripSeparator7 As ToolStripSeparator
+    Friend WithEvents ToolStripButton13 As ToolStripButton
+    Friend WithEvents ToolStripSeparator8 As ToolStripSeparator
+    Friend WithEvents ToolStripButton14 As ToolStripButton
+    Friend WithEvents ToolStripSeparator12 As ToolStripSeparator
+    Friend WithEvents ToolStripButton16 As ToolStripButton
+    Friend WithEvents ToolStripSeparator13 As ToolStripSeparator
+    Friend WithEvents ToolStripButton17 As ToolStripButton
+    Friend WithEvents ToolStripSeparator14 As ToolStripSeparator
+    Friend WithEvents ToolStripButton18 As ToolStripButton
+    Friend WithEvents ToolStripButton19 As ToolStripButton
+    Friend WithEvents ToolStripButton20 As ToolStripButton
+    Friend WithEvents ToolStripButton21 As ToolStripButton
+    Friend WithEvents ToolStripButton22 As ToolStripButton
+    Friend WithEvents ToolStripButton23 As ToolStripButton
+    Friend WithEvents ToolStripDropDownButton1 As ToolStripDropDownButton
+    Friend WithEvents ModificaDirettaToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DaPregeoToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ImportaDaEstrattoToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As ToolStripSeparator
+    Friend WithEvents ToolStripButton25 As ToolStripButton
+    Friend WithEvents ToolStripSeparator21 As ToolStripSeparator
+    Friend WithEvents ListBox2 As ListBox
+    Friend WithEvents ToolStripSeparator22 As ToolStripSeparator
+    Friend WithEvents AssociaTitolariToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripButton28 As ToolStripButton
+    Friend WithEvents ToolStripButton3 As ToolStripButton
+    Friend WithEvents ToolStripButton5 As ToolStripButton
+    Friend WithEvents ToolStripTextBox1 As ToolStripTextBox
+    Friend WithEvents MenuStrip1 As MenuStrip
+    Friend WithEvents FileToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator19 As ToolStripSeparator
+    Friend WithEvents LibrettoDaPDFToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DaPDFToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DaDATToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DaTAXToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DaClipBoardToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DaPregeoToolStripMenuItem As ToolStripMenuItem
+End Class
