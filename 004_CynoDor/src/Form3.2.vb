@@ -8,10 +8,10 @@ Imports CynoDor.Module4
 
 
 
-Partial Public Class Form3
+Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form3_Load(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Form3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ColLib As String
         Dim Testo As String
         Dim Middle As String
@@ -26,6 +26,8 @@ Partial Public Class Form3
         NomeEXE = UCase(Path.GetFileName(Application.ExecutablePath))
 
         CreaCartellaOK_Geo()
+        ' Under Mono a tool strip joined to the right-hand panel keeps a horizontal layout.
+        ToolStrip1.LayoutStyle = ToolStripLayoutStyle.VerticalStackWithOverflow
 
         TempoScadutoNew()
 
@@ -280,7 +282,7 @@ Partial Public Class Form3
         Me.TextBox1.SelectionStart = Len(Me.TextBox1.Text)
     End Sub
 
-    Private Sub Form3_Closing(sender As Object, e As CancelEventArgs)
+    Private Sub Form3_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
         Dim NomeEXE As String
         NomeEXE = UCase(Path.GetFileName(Application.ExecutablePath))
         SaveSetting("OK_GeoMappa", NomeEXE, "TOP", Me.Top)
@@ -355,7 +357,7 @@ Partial Public Class Form3
 
 
     Private Sub ToolStripButton11_Click(sender As Object, e As EventArgs) Handles ToolStripButton11.Click
-        Form1.ShowDialog()
+        RinumeraStazione.ShowDialog()
 
     End Sub
 

@@ -1,4 +1,4 @@
-Partial Public Class Form3
+Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub RendiLibrettoAltimetricoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RendiLibrettoAltimetricoToolStripMenuItem.Click
@@ -72,7 +72,7 @@ Partial Public Class Form3
     End Sub
 
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
-
+        Libretto = TextBox1.Text
     End Sub
 
     Private Sub CopiaCensuarioPerFoglioElettronicoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopiaCensuarioPerFoglioElettronicoToolStripMenuItem.Click
