@@ -272,7 +272,7 @@ Partial Public Class Form1
 		seg = sav.ShowDialog
 
 		If seg = Windows.Forms.DialogResult.OK Then
-			Percorso = UCase(sav.FileName)
+			Percorso = sav.FileName
 		Else
 			Exit Sub
 		End If
@@ -315,7 +315,7 @@ Partial Public Class Form1
 		Dim Segnale As DialogResult = ricerca.ShowDialog
 
 		If Segnale = Windows.Forms.DialogResult.OK Then
-			Comando = UCase(ricerca.FileName)
+			Comando = ricerca.FileName
 		Else
 			Exit Sub
 		End If
@@ -344,7 +344,7 @@ Partial Public Class Form1
 		Dim seg As DialogResult = ricerca.ShowDialog
 
 		If seg = Windows.Forms.DialogResult.OK Then
-			Comando = UCase(ricerca.FileName)
+			Comando = ricerca.FileName
 		Else
 			Exit Sub
 		End If

@@ -213,7 +213,7 @@ Partial Public Class Form1
         OpenFileDialog1.FilterIndex = 1
         OpenFileDialog1.RestoreDirectory = False
         If (OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-            Comando = UCase(OpenFileDialog1.FileName)
+            Comando = OpenFileDialog1.FileName
         Else
             Exit Sub
         End If
