@@ -1,4 +1,4 @@
-' The dialogs that the main window opens, to be written (issues 6 and 7).
+' The dialogs that the main window opens, to be written (issue 7).
 Public Class Form2
     Inherits Form
 End Class
@@ -18,8 +18,5 @@ Public Class ImportaPuntiEstratto
     Inherits Form
 End Class
 Public Class CalcoloCelerimetrico
-    Inherits Form
-End Class
-Public Class Relazione_Tecnica
     Inherits Form
 End Class
