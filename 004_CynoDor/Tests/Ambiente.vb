@@ -19,6 +19,8 @@ Friend Module Ambiente
     Friend ReadOnly Risposte As New Queue(Of MsgBoxResult)
     ''' <summary>Files to give the next open or save dialogs (Cancel when none is left).</summary>
     Friend ReadOnly FileScelti As New Queue(Of String)
+    ''' <summary>The program's dialogs (by class name) to close unanswered when they open.</summary>
+    Friend ReadOnly DaChiudere As New List(Of String)
 
     Private WithEvents Orologio As Windows.Forms.Timer
 
@@ -35,7 +37,7 @@ Friend Module Ambiente
         Logato = 1
         NomeLibretto = ""
         LibrettoSplit = New SezioniLibretto
-        Messaggi.Clear() : Risposte.Clear() : FileScelti.Clear()
+        Messaggi.Clear() : Risposte.Clear() : FileScelti.Clear() : DaChiudere.Clear()
         If Orologio Is Nothing Then
             Orologio = New Windows.Forms.Timer With {.Interval = 200}
             Orologio.Start()
@@ -79,6 +81,8 @@ Friend Module Ambiente
                 Finestra.DialogResult = If(Risposte.Count > 0, CType(Risposte.Dequeue(), DialogResult), DialogResult.OK)
             ElseIf Tipo = "DialogForm" Then
                 Rispondi(Finestra)
+            ElseIf DaChiudere.Contains(Tipo) Then
+                Finestra.Close()
             End If
         Next
     End Sub
