@@ -16,14 +16,21 @@ Public Module Module4
         Logato = 10
     End Sub
 
+    ''' <summary>The programs' folder: the one that holds CynoDor.</summary>
+    Private ReadOnly Property CartellaProgrammi As String
+        Get
+            Return IO.Path.GetDirectoryName(GetType(Module4).Assembly.Location)
+        End Get
+    End Property
+
     ''' <summary>Starts OK_GeoMappa, the suite's launcher, from the programs' folder.</summary>
     Public Sub TornaAGeomappa()
-        Process.Start(Application.StartupPath & "\OK_GeoMappa.EXE")
+        Process.Start(CartellaProgrammi & "\OK_GeoMappa.EXE")
     End Sub
 
     ''' <summary>Starts the program of the suite named in ModuloDaAttivare from the programs' folder.</summary>
     Public Sub AttivaModulo()
-        Process.Start(Application.StartupPath & "\" & ModuloDaAttivare)
+        Process.Start(CartellaProgrammi & "\" & ModuloDaAttivare)
     End Sub
 
     ' Pregeo (issue 6): what the main window calls, to be written.
