@@ -18,7 +18,8 @@ Public Class GestioneBackup
         Dim NomeDelFile As String
         ' The list holds bare file names, so the folder path is prefixed again.
         NomeDelFile = CartellaOK_Geo & "\archivi\salvaistantanea\" & ListBox1.Items.Item(ListBox1.SelectedIndex)
-        PictureBox1.Image = Image.FromFile(NomeDelFile)
+        ' GDI+ under Mono takes no backslash in a path.
+        PictureBox1.Image = Image.FromFile(NomeDelFile.Replace("\"c, IO.Path.DirectorySeparatorChar))
 
         ToolStripLabel1.Text = PictureBox1.Image.PixelFormat.ToString
 
@@ -57,10 +58,10 @@ Public Class GestioneBackup
 
         Dim NomeDelFile As String
         NomeDelFile = CartellaOK_Geo & "\archivi\salvaistantanea\" & ListBox1.Items.Item(ListBox1.SelectedIndex)
-        ' The image reaches the main window by way of the clipboard, and it stays on the clipboard
-        ' afterward.
-        Clipboard.SetImage(Image.FromFile(NomeDelFile))
-        Pregeo.DecoMappa.Immagine = Clipboard.GetImage
+        ' The image goes to the main window and on the clipboard, where it stays afterward. Mono's
+        ' clipboard gives no picture back, so the main window takes it from the file.
+        Pregeo.DecoMappa.Immagine = Image.FromFile(NomeDelFile.Replace("\"c, IO.Path.DirectorySeparatorChar))
+        Clipboard.SetImage(Pregeo.DecoMappa.Immagine)
 
         Form1.PictureBox1.Image = Pregeo.DecoMappa.Immagine
         Form1.DimensioneImmagine()

@@ -24,8 +24,8 @@ Module Module1
     Public ScalaModuli As Double
 
     ''' <summary>
-    ''' Scales the current image by ScalaDiRiduzione and stores the result back in Immagine by way
-    ''' of the clipboard.
+    ''' Scales the current image by ScalaDiRiduzione and stores the result in Immagine and on the
+    ''' clipboard (Mono's clipboard gives no picture back, so Immagine takes a copy directly).
     ''' </summary>
     Public Sub Ridimensiona()
         ' Load the input image. 
@@ -62,7 +62,7 @@ Module Module1
         gr_out.Dispose()
 
         Clipboard.SetImage(bm_out)
-        Pregeo.DecoMappa.Immagine = Clipboard.GetImage
+        Pregeo.DecoMappa.Immagine = New Bitmap(bm_out)
 
         bm_in.Dispose()
         bm_out.Dispose()
@@ -71,7 +71,8 @@ Module Module1
 
     ''' <summary>
     ''' Keeps the area inside the four margins at its original position on a new bitmap of the same
-    ''' size, and puts the result only on the clipboard.
+    ''' size, and puts the result on the clipboard and, as Mono's clipboard gives no picture back, in
+    ''' Immagine.
     ''' </summary>
     Public Function EliminaCornice() As Boolean
         Dim im As New Bitmap(Pregeo.DecoMappa.Immagine)
@@ -110,6 +111,7 @@ Module Module1
                 im.Height - (CornicieY1 + CornicieY2)),
             GraphicsUnit.Pixel)
         Clipboard.SetImage(bm_out)
+        Pregeo.DecoMappa.Immagine = New Bitmap(bm_out)
 
         ' Free the graphics resources.
         gr_out.Dispose()
