@@ -150,7 +150,8 @@ Public Class MisurateTests
     Private Shared Function Attendi(NomeFile As String) As String
         For i As Integer = 1 To 100
             For Each Trovato As String In Directory.GetFiles(Cartella, NomeFile, SearchOption.AllDirectories)
-                Return File.ReadAllText(Trovato)
+                ' The stand-in makes the file before it writes into it.
+                If File.ReadAllText(Trovato) <> "" Then Return File.ReadAllText(Trovato)
             Next
             Threading.Thread.Sleep(100)
         Next
