@@ -171,7 +171,11 @@ Partial Public Class Form1
     End Sub
 
 
-    Private Sub ToolStripMenuItem3_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub ToolStripMenuItem3_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem3.Click, ToolStripMenuItem8.Click, ToolStripMenuItem9.Click, ToolStripMenuItem10.Click, ToolStripMenuItem11.Click
+        ' Altezza Carattere: the entries' captions are the sizes (8, 10, 12, 14, 16).
+        TextBox1.Font = New Font(TextBox1.Font.FontFamily, CSng(CType(sender, ToolStripMenuItem).Text), TextBox1.Font.Style)
+        ' Under Mono the booklet's box takes the height of its new font: laid out again, it fills.
+        TextBox1.Parent.PerformLayout()
     End Sub
 
     Private Sub DaPDFToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DaPDFToolStripMenuItem.Click
@@ -295,7 +299,9 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs)
+    Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButton3.Click
+        ' Close, not Dispose: the window's closing routine (Form3_Closing) runs.
+        Me.Close()
     End Sub
 
     Private Sub ToolStripButton9_Click(sender As Object, e As EventArgs)
