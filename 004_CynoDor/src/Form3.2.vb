@@ -35,6 +35,8 @@ Partial Public Class Form1
         ConfiguraIOPRE()
 
         ToolStripTextBox1.Text = VersionePregeo
+        ' Under Mono the box that the vertical tool strip hosts is left 1 pixel wide.
+        ToolStripTextBox1.TextBox.Bounds = ToolStripTextBox1.Bounds
 
         ' A negative saved position, e.g. from a monitor no longer attached, is clamped to 0 so
         ' the window stays reachable.

@@ -7,6 +7,10 @@
 // handed, then shows it. Started as Notepad it is a plain text editor that saves on closing.
 // With OK_GEO_OSPITE_CHIUDI=1 in the environment (the tests) it notes and ends at once, and
 // OK_GEO_CARTELLA names the data folder that a test uses in place of Documents\OK_Geo.
+// Started as OK_Estratti with ASSOCIA it lists the extracts of Pregeo's estratti folder (the
+// setting OK_GeoMappa/Pregeo/Cartella, else the stand-in in stubs/ beside bin/) and writes the
+// path of the one chosen into TEMP\ESTRATTOASSOCIATO.txt; in the tests' mode it chooses only the
+// extract named in OK_GEO_OSPITE_SCELTA, if that folder holds it.
 using System;
 using System.Drawing;
 using System.IO;
@@ -25,7 +29,13 @@ static class Ospite
         string consegnato = string.Join(" ", args, 1, args.Length - 1);
         string file = Ritrova("/", consegnato.Replace('\\', '/').TrimStart('/')) ?? consegnato;
         File.AppendAllText(Path.Combine(cartella, "ospiti.log"), percorso + "|" + file + Environment.NewLine);
-        if (Environment.GetEnvironmentVariable("OK_GEO_OSPITE_CHIUDI") == "1")
+        bool chiudi = Environment.GetEnvironmentVariable("OK_GEO_OSPITE_CHIUDI") == "1";
+        if (nome.ToUpperInvariant() == "OK_ESTRATTI.EXE" && consegnato == "ASSOCIA")
+        {
+            Associa(Path.Combine(Path.GetDirectoryName(cartella), "TEMP", "ESTRATTOASSOCIATO.txt"), chiudi);
+            return;
+        }
+        if (chiudi)
             return;
 
         var finestra = new Form { Text = nome + " (stand-in)", Size = new Size(640, 480) };
@@ -64,5 +74,29 @@ static class Ospite
                 return trovato;
         }
         return null;
+    }
+
+    static void Associa(string risultato, bool chiudi)
+    {
+        string drive = Microsoft.VisualBasic.Interaction.GetSetting("OK_GeoMappa", "Pregeo", "Cartella",
+            Path.Combine(Path.GetDirectoryName(AppDomain.CurrentDomain.BaseDirectory.TrimEnd('/')), "stubs"));
+        string estratti = Path.Combine(drive.Replace('\\', '/'), "pregeo", "estratti");
+        string[] elenco = Directory.Exists(estratti) ? Directory.GetFiles(estratti) : new string[0];
+        Action<string> scegli = f => File.WriteAllText(risultato, f);
+        if (chiudi)
+        {
+            foreach (string f in elenco)
+                if (Path.GetFileName(f) == Environment.GetEnvironmentVariable("OK_GEO_OSPITE_SCELTA"))
+                    scegli(f);
+            return;
+        }
+        var finestra = new Form { Text = "OK_Estratti (stand-in): associa un estratto", Size = new Size(480, 360) };
+        var lista = new ListBox { Dock = DockStyle.Fill };
+        lista.Items.AddRange(elenco);
+        var associa = new Button { Text = "Associa", Dock = DockStyle.Bottom };
+        associa.Click += (s, e) => { if (lista.SelectedItem != null) { scegli((string)lista.SelectedItem); finestra.Close(); } };
+        finestra.Controls.Add(lista);
+        finestra.Controls.Add(associa);
+        Application.Run(finestra);
     }
 }
