@@ -55,15 +55,15 @@ Public Class MenuTests
 
     <Fact>
     Public Sub C6_DaPregeoDati_ApreLaFinestra()
-        Dim Aperta As Boolean = False
-        AddHandler Global.CynoDor.My.MyProject.Forms.DaPregeoDati.HandleCreated, Sub() Aperta = True
+        ' Mono reads "C:\pregeo\dati" from the current folder.
+        Directory.CreateDirectory(Path.Combine(Cartella, "C:", "pregeo", "dati"))
+        Dim Corrente As String = Directory.GetCurrentDirectory()
+        Directory.SetCurrentDirectory(Cartella)
         Try
-            Mostrata("DaPregeoDati", Sub() f.DaPregeoDATIToolStripMenuItem.PerformClick())
-        Catch ex As ObjectDisposedException
-            ' Until Pregeo's dati folder stands (issue 6), the window's Load fails on it and Mono
-            ' drops the window: it was opened all the same.
+            Assert.True(Mostrata("DaPregeoDati", Sub() f.DaPregeoDATIToolStripMenuItem.PerformClick()))
+        Finally
+            Directory.SetCurrentDirectory(Corrente)
         End Try
-        Assert.True(Aperta)
     End Sub
 
     <Fact>

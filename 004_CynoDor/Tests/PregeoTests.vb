@@ -11,7 +11,7 @@ Public Class PregeoTests
 
     ''' <summary>Pregeo's drive: a folder named C:, as Mono reads "C:\pregeo" from the current folder.</summary>
     Private Shared ReadOnly Drive As String = Path.Combine(Cartella, "C:")
-    Private Shared ReadOnly Radice As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", ".."))
+    Private Shared ReadOnly Radice As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, ".."))
     Private Shared ReadOnly Dati As String = Path.Combine(Drive, "pregeo", "dati")
     Private Shared ReadOnly Estratti As String = Path.Combine(Drive, "pregeo", "estratti")
 

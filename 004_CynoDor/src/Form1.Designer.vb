@@ -419,7 +419,6 @@ Partial Class Form1
         Me.AssociaTitolariToolStripMenuItem.Size = New System.Drawing.Size(206, 22)
         Me.AssociaTitolariToolStripMenuItem.Text = "Associa Titolari in Pregeo"
         Me.AssociaTitolariToolStripMenuItem.ToolTipText = "Associa Titolari al Libretto in Pregeo"
-        Me.AssociaTitolariToolStripMenuItem.Visible = False
         '
         'ToolStripSeparator20
         '
@@ -694,7 +693,6 @@ Partial Class Form1
         Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
         Me.ToolStripMenuItem6.Size = New System.Drawing.Size(58, 20)
         Me.ToolStripMenuItem6.Text = "Archivi"
-        Me.ToolStripMenuItem6.Visible = False
         '
         'ToolStripMenuItem2
         '
@@ -798,7 +796,6 @@ Partial Class Form1
         Me.LibrettoDaDisegnoToolStripMenuItem.Name = "LibrettoDaDisegnoToolStripMenuItem"
         Me.LibrettoDaDisegnoToolStripMenuItem.Size = New System.Drawing.Size(128, 20)
         Me.LibrettoDaDisegnoToolStripMenuItem.Text = "Libretto da Disegno"
-        Me.LibrettoDaDisegnoToolStripMenuItem.Visible = False
         '
         'EstrattoToolStripMenuItem
         '
