@@ -19,7 +19,7 @@ Public Class CalcoloCelerimetrico
                 Case "1"
                     ' "1|station|hs|note|"; "1|station|note|" has no height.
                     Stazione = C(1)
-                    Hs = Numero(C(2)).GetValueOrDefault()
+                    Hs = LeggiNumero(C(2)).GetValueOrDefault()
                     Risultato &= vbCrLf & "Stazione " & Stazione & "  (0, 0, 0)  hs " & Hs.ToString("0.000", CultureInfo.InvariantCulture) & vbCrLf &
                         String.Format("{0,-16}{1,12}{2,12}{3,10}", "Punto", "Est", "Nord", "Quota") & vbCrLf
                 Case "2"
@@ -27,11 +27,11 @@ Public Class CalcoloCelerimetrico
                     ' "2|point|az|z|D|hp|note|"; "2|point|az|z|D|note|" has no prism height, and
                     ' "2|point|az|D|note|" is planimetric (z 100 gon).
                     Dim Campi As Integer = UBound(Split(Riga, "|"))
-                    Dim Az As Double? = Numero(C(2)), Z As Double? = Numero(C(3)), D As Double? = Numero(C(4)), Hp As Double? = 0
+                    Dim Az As Double? = LeggiNumero(C(2)), Z As Double? = LeggiNumero(C(3)), D As Double? = LeggiNumero(C(4)), Hp As Double? = 0
                     If Campi <= 5 Then
-                        Z = 100 : D = Numero(C(3))
+                        Z = 100 : D = LeggiNumero(C(3))
                     ElseIf Campi >= 7 Then
-                        Hp = Numero(C(5))
+                        Hp = LeggiNumero(C(5))
                     End If
                     If Stazione Is Nothing OrElse Not (Az.HasValue AndAlso Z.HasValue AndAlso D.HasValue AndAlso Hp.HasValue) Then
                         Risultato &= String.Format("{0,-16}misure non valide", C(1)) & vbCrLf

@@ -20,7 +20,7 @@ Public Class Form2
         For Each Riga As String In Split(Replace(My.Computer.FileSystem.ReadAllText(ricerca.FileName), vbCr, ""), vbLf)
             Dim Campi() As String = Split(Riga & "|||", "|")
             ' A line whose coordinates are no numbers, such as a heading, holds no point.
-            If Trim(Campi(0)) <> "" AndAlso Numero(Campi(1)).HasValue AndAlso Numero(Campi(2)).HasValue Then
+            If Trim(Campi(0)) <> "" AndAlso LeggiNumero(Campi(1)).HasValue AndAlso LeggiNumero(Campi(2)).HasValue Then
                 CheckedListBox1.Items.Add("8|" & Trim(Campi(0)) & "|" & Trim(Campi(1)) & "|" & Trim(Campi(2)) & "||" & Trim(Campi(3)) & "|")
             End If
         Next

@@ -107,7 +107,7 @@ Public Module LibrettoPunti
     End Function
 
     ''' <summary>A number written with a point as the booklet writes it, or Nothing.</summary>
-    Public Function Numero(Testo As String) As Double?
+    Public Function LeggiNumero(Testo As String) As Double?
         Dim Valore As Double
         If Double.TryParse(Trim(Testo), NumberStyles.Float, CultureInfo.InvariantCulture, Valore) Then Return Valore
         Return Nothing
