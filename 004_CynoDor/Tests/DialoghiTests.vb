@@ -48,8 +48,9 @@ Public Class DialoghiTests
         Dim Fatto As Boolean = False
         Dim Orologio As New Windows.Forms.Timer With {.Interval = 100}
         AddHandler Orologio.Tick, Sub()
+                                      ' A message box still open comes from the dialog's Load: the dialog is not ready.
                                       Dim Dialogo As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(d) d.Visible)
-                                      If Dialogo Is Nothing Then Return
+                                      If Dialogo Is Nothing OrElse Application.OpenForms.Cast(Of Form).Any(Function(m) m.GetType().Name = "MessageBoxForm") Then Return
                                       Orologio.Stop()
                                       Azione(Dialogo)
                                       ' A dialog still open here has refused its job: the test goes on to fail.
