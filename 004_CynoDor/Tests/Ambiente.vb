@@ -53,9 +53,13 @@ Friend Module Ambiente
         Return f
     End Function
 
-    ''' <summary>Closes the main window without its closing routine and forgets it.</summary>
+    ''' <summary>
+    ''' Closes the main window and Form10 (which keeps its work) without their closing routines,
+    ''' and forgets them.
+    ''' </summary>
     Friend Sub Chiudi()
         Global.CynoDor.My.MyProject.Forms.Form1 = Nothing
+        Global.CynoDor.My.MyProject.Forms.Form10 = Nothing
     End Sub
 
     ''' <summary>
