@@ -17,7 +17,9 @@ Public Class Form1
         Dim ricerca As New OpenFileDialog
         If ricerca.ShowDialog() <> DialogResult.OK Then Exit Sub
         LeggiMisurate(ricerca.FileName)
-        Form2.ShowDialog()
+        ' Not modal: Form2's Chiudi ends it with Dispose, after which Mono would leave this window
+        ' disabled.
+        Form2.Show()
     End Sub
 
     ''' <summary>

@@ -5,6 +5,8 @@ Partial Public Class Form1
 
     Private Sub DaPregeoDATIToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DaPregeoDATIToolStripMenuItem.Click
         DaPregeoDati.ShowDialog()
+        ' The dialog ends with Dispose, after which Mono leaves the windows it disabled disabled.
+        Enabled = True
     End Sub
 
     Private Sub LibrettoDaDisegnoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LibrettoDaDisegnoToolStripMenuItem.Click
