@@ -194,7 +194,7 @@ Partial Public Class Form1
 
         Dim Righe() As String = Split(TextBox1.Text, vbCrLf)
         For I As Integer = 0 To UBound(Righe)
-            If InStr(Righe(I), "6|Dati per ag") > 0 OrElse InStr(Righe(I), "6|PARTICELLA|") > 0 OrElse InStr(Righe(I), "6|DITTA|") > 0 Then Exit For
+            If InizioCensuarioOProposta(Righe(I)) Then Exit For
             Dim Campi() As String = Split(Righe(I), "|")
             Select Case Campi(0)
                 Case "1", "2", "3", "7", "8"

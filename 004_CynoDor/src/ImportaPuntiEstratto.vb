@@ -21,15 +21,7 @@ Public Class ImportaPuntiEstratto
     End Sub
 
     Private Sub ToolStripButton1_Click(sender As Object, e As EventArgs) Handles ToolStripButton1.Click
-        If CheckedListBox1.CheckedItems.Count = 0 Then
-            MsgBox("Nessun punto selezionato!")
-            Exit Sub
-        End If
-        Dim Testo As String = Form1.TextBox1.Text
-        AggiungiRighe8(Testo, CheckedListBox1.CheckedItems.Cast(Of String)())
-        Form1.TextBox1.Text = Testo
-        Form1.TextBox1.SelectionStart = 0
-        Me.Close()
+        If AggiungiPuntiScelti(CheckedListBox1) Then Me.Close()
     End Sub
 
     Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click

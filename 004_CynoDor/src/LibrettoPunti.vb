@@ -81,7 +81,7 @@ Public Module LibrettoPunti
         Dim Presenti As List(Of String) = NomiPunti(Testo, "8")
         Dim Dove As Integer = Righe.FindLastIndex(Function(r) TipoRiga(r) = "8") + 1
         If Dove = 0 Then
-            Dove = Righe.FindIndex(Function(r) InStr(r, "6|Dati per ag") > 0 OrElse InStr(r, "6|PARTICELLA|") > 0 OrElse InStr(r, "6|DITTA|") > 0)
+            Dove = Righe.FindIndex(AddressOf InizioCensuarioOProposta)
             If Dove < 0 Then Dove = Righe.Count
         End If
         Dim Aggiunte As Integer = 0
@@ -94,6 +94,22 @@ Public Module LibrettoPunti
         Next
         Testo = UnisciRighe(Righe)
         Return Aggiunte
+    End Function
+
+    ''' <summary>
+    ''' The rows 8 ticked in a dialog's list, added to the main window's booklet; False, with a
+    ''' message, when none is ticked.
+    ''' </summary>
+    Public Function AggiungiPuntiScelti(Lista As CheckedListBox) As Boolean
+        If Lista.CheckedItems.Count = 0 Then
+            MsgBox("Nessun punto selezionato!")
+            Return False
+        End If
+        Dim Testo As String = Form1.TextBox1.Text
+        AggiungiRighe8(Testo, Lista.CheckedItems.Cast(Of String)())
+        Form1.TextBox1.Text = Testo
+        Form1.TextBox1.SelectionStart = 0
+        Return True
     End Function
 
     ''' <summary>True for a whole number written in digits only ("007").</summary>

@@ -68,6 +68,14 @@ Public Module ModuliStringheTXT
     End Sub
 
     ''' <summary>
+    ''' True for the row where the survey's rows end: the census model ("6|Dati per ag") or the
+    ''' proposal (its first 6|PARTICELLA| or 6|DITTA| row) begins there.
+    ''' </summary>
+    Public Function InizioCensuarioOProposta(Riga As String) As Boolean
+        Return InStr(Riga, "6|Dati per ag") > 0 OrElse InStr(Riga, "6|PARTICELLA|") > 0 OrElse InStr(Riga, "6|DITTA|") > 0
+    End Function
+
+    ''' <summary>
     ''' Reads row 0 ("0|date|protocol|comune|foglio|...|SURNAME NAME|title|province|") and row 9
     ''' ("9|...|...|...|...|version|type|instrument|") of the sections that EsplodiLibretto made.
     ''' </summary>
