@@ -19,8 +19,6 @@ Friend Module Ambiente
     Friend ReadOnly Risposte As New Queue(Of MsgBoxResult)
     ''' <summary>Files to give the next open or save dialogs (Cancel when none is left).</summary>
     Friend ReadOnly FileScelti As New Queue(Of String)
-    ''' <summary>The program's dialogs (by class name) to close unanswered when they open.</summary>
-    Friend ReadOnly DaChiudere As New List(Of String)
 
     Private WithEvents Orologio As Windows.Forms.Timer
 
@@ -37,7 +35,7 @@ Friend Module Ambiente
         Logato = 1
         NomeLibretto = ""
         LibrettoSplit = New SezioniLibretto
-        Messaggi.Clear() : Risposte.Clear() : FileScelti.Clear() : DaChiudere.Clear()
+        Messaggi.Clear() : Risposte.Clear() : FileScelti.Clear()
         If Orologio Is Nothing Then
             Orologio = New Windows.Forms.Timer With {.Interval = 200}
             Orologio.Start()
@@ -60,6 +58,26 @@ Friend Module Ambiente
     Friend Sub Chiudi()
         Global.CynoDor.My.MyProject.Forms.Form1 = Nothing
         Global.CynoDor.My.MyProject.Forms.Form10 = Nothing
+    End Sub
+
+    ''' <summary>Starts what opens dialog T, and acts in the dialog as a user would once it shows.</summary>
+    Friend Sub ConDialogo(Of T As Form)(Avvio As Action, Azione As Action(Of T))
+        Dim Fatto As Boolean = False
+        Dim Guardia As New Windows.Forms.Timer With {.Interval = 100}
+        AddHandler Guardia.Tick, Sub()
+                                     ' A message box still open comes from the dialog's Load: the dialog is not ready.
+                                     Dim Dialogo As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(d) d.Visible)
+                                     If Dialogo Is Nothing OrElse Application.OpenForms.Cast(Of Form).Any(Function(m) m.GetType().Name = "MessageBoxForm") Then Return
+                                     Guardia.Stop()
+                                     Azione(Dialogo)
+                                     ' A dialog still open here has refused its job: the test goes on to fail.
+                                     If Dialogo.Visible Then Dialogo.Close()
+                                     Fatto = True
+                                 End Sub
+        Guardia.Start()
+        Avvio()
+        Guardia.Dispose()
+        Assert.True(Fatto)
     End Sub
 
     ''' <summary>
@@ -86,8 +104,6 @@ Friend Module Ambiente
                 Finestra.DialogResult = If(Risposte.Count > 0, CType(Risposte.Dequeue(), DialogResult), DialogResult.OK)
             ElseIf Tipo = "DialogForm" Then
                 Rispondi(Finestra)
-            ElseIf DaChiudere.Contains(Tipo) Then
-                Finestra.Close()
             End If
         Next
     End Sub

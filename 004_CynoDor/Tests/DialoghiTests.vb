@@ -43,26 +43,6 @@ Public Class DialoghiTests
         Return Principale(Libretto & "6|<EMP>H007.EMP|" & vbCrLf)
     End Function
 
-    ''' <summary>Starts what opens dialog T, and acts in the dialog as a user would once it shows.</summary>
-    Private Shared Sub ConDialogo(Of T As Form)(Avvio As Action, Azione As Action(Of T))
-        Dim Fatto As Boolean = False
-        Dim Orologio As New Windows.Forms.Timer With {.Interval = 100}
-        AddHandler Orologio.Tick, Sub()
-                                      ' A message box still open comes from the dialog's Load: the dialog is not ready.
-                                      Dim Dialogo As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(d) d.Visible)
-                                      If Dialogo Is Nothing OrElse Application.OpenForms.Cast(Of Form).Any(Function(m) m.GetType().Name = "MessageBoxForm") Then Return
-                                      Orologio.Stop()
-                                      Azione(Dialogo)
-                                      ' A dialog still open here has refused its job: the test goes on to fail.
-                                      If Dialogo.Visible Then Dialogo.Close()
-                                      Fatto = True
-                                  End Sub
-        Orologio.Start()
-        Avvio()
-        Orologio.Dispose()
-        Assert.True(Fatto)
-    End Sub
-
     <Fact>
     Public Sub C1_AvvioConLibrettoVuoto_ApreEditRigaZeroNove()
         Dim f As Form1 = Nothing

@@ -165,8 +165,7 @@ Public Class LibrettoTests
         Dim f = Principale(Corpo)
         LibrettoSplit.TecnicoCognome = "ROSSI" : LibrettoSplit.TecnicoNome = "MARIO"
         LibrettoSplit.TecnicoQualifica = "GEOMETRA" : LibrettoSplit.TecnicoProvincia = "PADOVA"
-        DaChiudere.Add("Form6")
-        f.ToolStripMenuItem5.PerformClick()
+        ConDialogo(Of Form6)(Sub() f.ToolStripMenuItem5.PerformClick(), Sub(d) d.Close())
         Assert.Equal("0|22122021|9999|E515|0150|474|ROSSI MARIO|GEOMETRA|PADOVA|" & vbCrLf &
             "9|10|10|20|9999|PREGEO 10.00-G,APAG 2.12|TM|STAZIONE TOTALE E GPS TRIMBLE|" & vbCrLf, f.TextBox1.Text)
     End Sub

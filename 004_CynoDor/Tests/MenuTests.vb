@@ -38,21 +38,6 @@ Public Class MenuTests
         Return Split(f.TextBox1.Text, vbCrLf)
     End Function
 
-    ''' <summary>Runs Azione and closes the window NomeForm once it is shown; True when it was.</summary>
-    Private Shared Function Mostrata(NomeForm As String, Azione As Action) As Boolean
-        Dim Vista As Boolean = False
-        Using Guardia As New Windows.Forms.Timer With {.Interval = 100}
-            AddHandler Guardia.Tick, Sub()
-                                         For Each Finestra As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                                             If Finestra.GetType().Name = NomeForm Then Vista = True : Finestra.Close()
-                                         Next
-                                     End Sub
-            Guardia.Start()
-            Azione()
-        End Using
-        Return Vista
-    End Function
-
     <Fact>
     Public Sub C6_DaPregeoDati_ApreLaFinestra()
         ' Mono reads "C:\pregeo\dati" from the current folder.
@@ -60,7 +45,7 @@ Public Class MenuTests
         Dim Corrente As String = Directory.GetCurrentDirectory()
         Directory.SetCurrentDirectory(Cartella)
         Try
-            Assert.True(Mostrata("DaPregeoDati", Sub() f.DaPregeoDATIToolStripMenuItem.PerformClick()))
+            ConDialogo(Of DaPregeoDati)(Sub() f.DaPregeoDATIToolStripMenuItem.PerformClick(), Sub(d) d.Close())
         Finally
             Directory.SetCurrentDirectory(Corrente)
         End Try
@@ -68,7 +53,7 @@ Public Class MenuTests
 
     <Fact>
     Public Sub C32_LibrettoDaDisegno_ApreForm10()
-        Assert.True(Mostrata("Form10", Sub() f.LibrettoDaDisegnoToolStripMenuItem.PerformClick()))
+        ConDialogo(Of Form10)(Sub() f.LibrettoDaDisegnoToolStripMenuItem.PerformClick(), Sub(d) d.Close())
     End Sub
 
     <Fact>

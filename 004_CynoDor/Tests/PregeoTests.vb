@@ -65,17 +65,6 @@ Public Class PregeoTests
         Return Log
     End Function
 
-    ''' <summary>Runs what the user does in a dialog once it shows.</summary>
-    Private Shared Sub AllaApertura(Dialogo As Form, Azione As Action)
-        Dim Mostrato As EventHandler = Nothing
-        Mostrato = Sub(s, e)
-                       If Not Dialogo.Visible Then Return
-                       RemoveHandler Dialogo.VisibleChanged, Mostrato
-                       Dialogo.BeginInvoke(Azione)
-                   End Sub
-        AddHandler Dialogo.VisibleChanged, Mostrato
-    End Sub
-
     <Fact>
     Public Sub C6_DaPregeoDati_ElencaIDatDiPregeoEImportaQuelloScelto()
         Dim Libretto1 As String = Testo(Zero, Nove, Rilievo)
@@ -168,22 +157,21 @@ Public Class PregeoTests
     <Fact>
     Public Sub C24_RelazioneTecnica_SalvaRigheSeiEAnnullaLasciaIlLibretto()
         Dim f As Form1 = Principale(Testo(Zero, Nove, Rilievo, "6|***** Relazione Tecnica *****|", "6|Prima riga.|", "8|201|1000.000|2000.000||"))
-        Dim d As Relazione_Tecnica = Global.CynoDor.My.MyProject.Forms.Relazione_Tecnica
         Dim Letto As String = Nothing
-        AllaApertura(d, Sub()
-                            Letto = d.TextBox1.Text
-                            d.TextBox1.Text = "Prima riga." & vbCrLf & vbCrLf & "Seconda riga."
-                            d.ToolStripButton1.PerformClick()
-                        End Sub)
-        f.ToolStripButton25.PerformClick()
+        ConDialogo(Of Relazione_Tecnica)(Sub() f.ToolStripButton25.PerformClick(),
+                                         Sub(d)
+                                             Letto = d.TextBox1.Text
+                                             d.TextBox1.Text = "Prima riga." & vbCrLf & vbCrLf & "Seconda riga."
+                                             d.ToolStripButton1.PerformClick()
+                                         End Sub)
         Assert.Equal("Prima riga." & vbCrLf, Letto)
         Dim Atteso As String = Testo(Zero, Nove, Rilievo, "6|***** Relazione Tecnica *****|", "6|Prima riga.|", "6|Seconda riga.|", "8|201|1000.000|2000.000||")
         Assert.Equal(Atteso, f.TextBox1.Text)
-        AllaApertura(d, Sub()
-                            d.TextBox1.Text = ""
-                            d.ToolStripButton2.PerformClick()
-                        End Sub)
-        f.ToolStripButton25.PerformClick()
+        ConDialogo(Of Relazione_Tecnica)(Sub() f.ToolStripButton25.PerformClick(),
+                                         Sub(d)
+                                             d.TextBox1.Text = ""
+                                             d.ToolStripButton2.PerformClick()
+                                         End Sub)
         Assert.Equal(Atteso, f.TextBox1.Text)
     End Sub
 
