@@ -62,22 +62,22 @@ Public Class MisurateTests
     Public Sub M3_DistanzaMinMax_PartendoDalRecordTre()
         Dim f = Statistiche(Dodici)
         f.ToolStripButton1.PerformClick()
-        Assert.Equal({"Distanza Massima     " & vbCrLf & Dodici(8),
-                      "Distanza Minima > 10 " & vbCrLf & Dodici(6),
-                      "Distanza Minima > 0  " & vbCrLf & Dodici(9)}, Elenco(f))
+        ' Each heading and its record are two items: a ListBox draws only an item's first line.
+        Assert.Equal({"Distanza Massima     ", Dodici(8),
+                      "Distanza Minima > 10 ", Dodici(6),
+                      "Distanza Minima > 0  ", Dodici(9)}, Elenco(f))
     End Sub
 
     <Fact>
-    Public Sub M3_RecordTreMinimoSopraDieci_Resta()
-        ' Record 3 seeds the minimum above 10 together with its record, so it wins when nothing
-        ' is smaller.
-        Dim righe = Dodici.ToArray()
-        righe(6) = Record("06", "31", "80.000")
-        righe(11) = Record("11", "12", "50.000")
-        righe(0) = Record("01", "02", "45.000")
+    Public Sub M3_RecordTreSeminaMassimoEMinimi_ColSuoRecord()
+        ' Record 3 seeds the maximum and both minima together with its record, so it wins each
+        ' of them when no other record has a distance above 0.
+        Dim righe = Dodici.Select(Function(r, i) If(i = 3, r, Record("01", "02", "-9999.000"))).ToArray()
         Dim f = Statistiche(righe)
         f.ToolStripButton1.PerformClick()
-        Assert.Equal("Distanza Minima > 10 " & vbCrLf & righe(3), Elenco(f)(1))
+        Assert.Equal({"Distanza Massima     ", righe(3),
+                      "Distanza Minima > 10 ", righe(3),
+                      "Distanza Minima > 0  ", righe(3)}, Elenco(f))
     End Sub
 
     <Fact>
@@ -124,7 +124,7 @@ Public Class MisurateTests
         ' The stand-in notes the file it was handed, which it opens.
         Dim Consegnato As String() = Attendi("ospiti.log").Trim().Split("|"c)
         Assert.Equal("/NOTEPAD.EXE", Consegnato(0))
-        Assert.Equal(Dodici(1) & Dodici(7), File.ReadAllText(Consegnato(1)))
+        Assert.Equal(Dodici(1) & vbCrLf & Dodici(7) & vbCrLf, File.ReadAllText(Consegnato(1)))
     End Sub
 
     <Fact>

@@ -10,7 +10,7 @@ Public Class Form2
         Dim i As Int64
 
         For i = 0 To ListBox1.Items.Count - 1
-            riga = riga & ListBox1.Items(i)
+            riga = riga & ListBox1.Items(i) & vbCrLf
         Next
 
         ' This overwrites the file. ASCII turns any non-ASCII character into '?'.
@@ -62,6 +62,8 @@ Public Class Form2
         ' Record 3 seeds every running min and max, so the list needs at least four records. The
         ' guard above exits silently below ten and leaves the list as it was.
         DMaggiore10Rec = Form1.Lista1(3)
+        DArmonicaRec = Form1.Lista1(3)
+        DMaggiorediZeroRec = Form1.Lista1(3)
 
         Distanza = Form1.Lista1(3)
         ' Distance is the 14 characters from column 33. Val reads only the leading number, so a
@@ -87,9 +89,12 @@ Public Class Form2
                 DMaggiorediZeroRec = Form1.Lista1(maxrec)
             End If
         Next
-        ListBox1.Items.Add("Distanza Massima     " + Chr(13) + Chr(10) + DArmonicaRec)
-        ListBox1.Items.Add("Distanza Minima > 10 " + Chr(13) + Chr(10) + DMaggiore10Rec)
-        ListBox1.Items.Add("Distanza Minima > 0  " + Chr(13) + Chr(10) + DMaggiorediZeroRec)
+        ListBox1.Items.Add("Distanza Massima     ")
+        ListBox1.Items.Add(DArmonicaRec)
+        ListBox1.Items.Add("Distanza Minima > 10 ")
+        ListBox1.Items.Add(DMaggiore10Rec)
+        ListBox1.Items.Add("Distanza Minima > 0  ")
+        ListBox1.Items.Add(DMaggiorediZeroRec)
     End Sub
 
     Private Sub ToolStripButton4_Click(sender As Object, e As EventArgs) Handles ToolStripButton4.Click

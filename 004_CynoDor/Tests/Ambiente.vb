@@ -33,6 +33,7 @@ Friend Module Ambiente
         Environment.SetEnvironmentVariable("OK_GEO_OSPITE_CHIUDI", "1")
         CreaCartellaOK_Geo()
         Logato = 1
+        ContinuaSiNo = 0
         NomeLibretto = ""
         LibrettoSplit = New SezioniLibretto
         Messaggi.Clear() : Risposte.Clear() : FileScelti.Clear()

@@ -57,11 +57,14 @@ Public Class DialoghiTests
 
     <Fact>
     Public Sub C19_EditRigaZeroNove_RiportaLeRigheInTesta()
-        ' Row 9 after the others: the start asks for it and Form6 puts it back at the head.
+        ' Row 9 after the others: the start asks for it and Form6 puts it back at the head. The
+        ' tagged rows, kept aside while the booklet is shown, stay through each edit.
+        Dim Etichette As String = "6|<EMP>H007.EMP|" & vbCrLf & "6|<TIT>ROSSI MARIO|" & vbCrLf
         Dim f As Form1 = Nothing
-        ConDialogo(Of Form6)(Sub() f = Principale(Zero & vbCrLf & Misure & PF01 & vbCrLf & Nove & vbCrLf), Sub(d) d.ToolStripButton1.PerformClick())
+        ConDialogo(Of Form6)(Sub() f = Principale(Zero & vbCrLf & Misure & PF01 & vbCrLf & Nove & vbCrLf & Etichette), Sub(d) d.ToolStripButton1.PerformClick())
         Assert.Equal(Libretto, f.TextBox1.Text)
         Assert.StartsWith("Il Libretto non contiene la riga 9", Messaggi.Single())
+        Assert.Equal({"ROSSI MARIO"}, f.ListBox2.Items.Cast(Of String))
 
         ConDialogo(Of Form6)(AddressOf f.ToolStripButton13.PerformClick, Sub(d)
                                                                               d.DataGridView1.Rows(1).Cells(2).Value = ""
@@ -70,13 +73,21 @@ Public Class DialoghiTests
                                                                           End Sub)
         Assert.Equal("Campo vuoto nella riga 0: Protocollo", Messaggi.Last())
         Assert.Equal(Libretto, f.TextBox1.Text)
+        Assert.Equal({"ROSSI MARIO"}, f.ListBox2.Items.Cast(Of String))
 
+        Logato = 1
         ConDialogo(Of Form6)(AddressOf f.ToolStripButton13.PerformClick, Sub(d)
                                                                               d.DataGridView1.Rows(1).Cells(2).Value = "1234"
                                                                               d.DataGridView1.Rows(14).Cells(2).Value = ""
                                                                               d.ToolStripButton1.PerformClick()
                                                                           End Sub)
         Assert.Equal(Libretto.Replace("10122010|1|", "10122010|1234|").Replace("|STAZIONE TOTALE|", "||"), f.TextBox1.Text)
+        Assert.Equal({"ROSSI MARIO"}, f.ListBox2.Items.Cast(Of String))
+        Assert.Equal("H007.EMP", LibrettoSplit.EstrattoNome)
+        f.Close()
+        Dim Scritto As String = File.ReadAllText(Path.Combine(Cartella, "provviso.TXT"))
+        Assert.Contains("6|<EMP>H007.EMP|" & vbCrLf, Scritto)
+        Assert.EndsWith("6|<TIT>ROSSI MARIO|" & vbCrLf, Scritto)
     End Sub
 
     <Fact>

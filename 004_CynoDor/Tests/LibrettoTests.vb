@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports UglyToad.PdfPig.Writer
 Imports Xunit
 
@@ -73,6 +74,10 @@ Public Class LibrettoTests
         Assert.Equal(Atteso, File.ReadAllText(Libretto))
         Assert.Equal(Atteso, File.ReadAllText(Path.Combine(Cartella, "provviso.TXT")))
         Assert.Equal("40", GetSetting("OK_GeoMappa", UCase(Path.GetFileName(Application.ExecutablePath)), "LEFT"))
+
+        ' The next start opens the window where it was closed.
+        Chiudi()
+        Assert.Equal(40, Principale("").Left)
     End Sub
 
     <Fact>
@@ -133,13 +138,20 @@ Public Class LibrettoTests
         Assert.Equal("NRIPLA60B02F205Z", LibrettoSplit.TecnicoCodiceFiscale)
         Assert.Contains("6|<TIT>NERI PAOLO|", Clipboard.GetText())
 
-        ' From the menu the booklet is loaded the same way, then Pregeo is offered.
+        ' From the menu the booklet is loaded the same way, then Pregeo is offered: the demo
+        ' writes nothing into it.
+        DrivePregeoProg = Cartella
+        Directory.CreateDirectory(Path.Combine(Cartella, "pregeo"))
+        Dim INI As String = Scrivi(Path.Combine("pregeo", "PREGEO.INI"), "[Pregeo]" & vbCrLf & "Versione=X" & vbCrLf & "[Tecnico]" & vbCrLf & "Cognome=ROSSI" & vbCrLf)
+        Dim Prima As Byte() = File.ReadAllBytes(INI)
         Messaggi.Clear()
         FileScelti.Enqueue(NomePdf)
         Risposte.Enqueue(MsgBoxResult.Ok)
+        Risposte.Enqueue(MsgBoxResult.Yes)
         Risposte.Enqueue(MsgBoxResult.No)
         f.DaPDFToolStripMenuItem.PerformClick()
-        Assert.Equal("Vuoi salvare il Libretto in Pregeo?", Messaggi.Last())
+        Assert.Equal({"Vuoi salvare il Libretto in Pregeo?", "Vuoi esportare il Libretto elaborato in CAD?"}, Messaggi.Skip(1))
+        Assert.Equal(Prima, File.ReadAllBytes(INI))
     End Sub
 
     <Fact>
@@ -224,7 +236,17 @@ Public Class LibrettoTests
     <Fact>
     Public Sub C26_InserisciEliminaSeparatori()
         Dim Libretto As String = Corpo & "1|101|1.5||" & vbCrLf & "2|300|1|100|5|1.6||" & vbCrLf & "7|A|B|" & vbCrLf & "8|PF01|1|2|" & vbCrLf
-        Dim f = Principale(Libretto)
+        Dim f = Principale(Corpo)
+        ' The rows after Corpo are typed, each ended with Enter, which the box's KeyDown takes.
+        f.TextBox1.SelectionStart = f.TextBox1.TextLength
+        Dim Tasto As KeyEventArgs = Nothing
+        For Each Riga As String In Split(Mid(Libretto, Len(Corpo) + 1), vbCrLf).Take(4)
+            f.TextBox1.SelectedText = Riga
+            Tasto = New KeyEventArgs(Keys.Enter)
+            GetType(Control).GetMethod("OnKeyDown", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(f.TextBox1, {Tasto})
+        Next
+        Assert.True(Tasto.SuppressKeyPress)
+        Assert.Equal(Libretto, f.TextBox1.Text)
         f.ToolStripButton22.PerformClick()
         Assert.Equal(Zero & vbCrLf & Nove & vbCrLf & "6|---|" & vbCrLf & "1|100|1.500||" & vbCrLf &
             "2|200|12.3456|100.0000|50.123|1.600||" & vbCrLf & "2|201|112.3456|99.0000|70.456|1.600||" & vbCrLf &
@@ -237,8 +259,11 @@ Public Class LibrettoTests
     <Fact>
     Public Sub C27_OkGeoMappa_AvviaIlLanciatoreEChiude()
         Dim f = Principale(Corpo)
+        ' Only the launcher that this CynoDor started: a child of the test's own process (the
+        ' parent's id is the second field after the name in /proc/<id>/stat).
+        Dim Io As String = CStr(Process.GetCurrentProcess().Id)
         Dim Avviati = Function() Directory.GetDirectories("/proc").Where(Function(d) File.Exists(d & "/cmdline") AndAlso
-            File.ReadAllText(d & "/cmdline").Contains("OK_GeoMappa.EXE")).ToArray()
+            File.ReadAllText(d & "/cmdline").Contains("OK_GeoMappa.EXE") AndAlso File.ReadAllText(d & "/stat").Split(")"c).Last().Split(" "c)(2) = Io).ToArray()
         f.ChiudiToolStripMenuItem.PerformClick()
         Assert.True(f.IsDisposed)
         Dim Processi As String() = {}

@@ -11,7 +11,7 @@ Public Class MenuTests
     Private Const Libretto As String =
         "0|101210|1|D040|0220|1|ROSSI MARIO|GEOMETRA|PADOVA|" & vbCrLf &
         "9|2|10|20|9995|PREGEO 10.00-G,APAG 2.12|FM|STAZIONE TOTALE|" & vbCrLf &
-        "8|PF01/0220/A001|100.00|200.00|" & vbCrLf &
+        "8|PF01/0220/A001|100.00|200.00||PF01 PALO|" & vbCrLf &
         "1|100|1.55|STAZ A|" & vbCrLf &
         "2|PF01|45.1200|98.4560|12.345|1.80|SF|" & vbCrLf &
         "2|PF02/0220|145.1200|99.4560|22.345|1.80|re|" & vbCrLf &
@@ -182,15 +182,16 @@ Public Class MenuTests
 
     <Fact>
     Public Sub C23_CompletaNomePF_ConFoglioEComune()
+        ' Only the names change: row 8's description "PF01 PALO" stays as it is.
         f.CompletaNomePFToolStripMenuItem.PerformClick()
-        Assert.Equal({"8|PF01/0220/A001|100.00|200.00|", "1|100|1.55|STAZ A|", "2|PF01/0220/D040|45.1200|98.4560|12.345|1.80|SF|",
+        Assert.Equal({"8|PF01/0220/A001|100.00|200.00||PF01 PALO|", "1|100|1.55|STAZ A|", "2|PF01/0220/D040|45.1200|98.4560|12.345|1.80|SF|",
                       "2|PF02/0220/D040|145.1200|99.4560|22.345|1.80|re|", "7|PF01/0220/D040|PF02/0220/D040|"}, Righe().Skip(2).Take(5).ToArray())
     End Sub
 
     <Fact>
     Public Sub C23_PFDaCodiceCatastaleACodiceFiscale_ComuneDellaRigaZero()
         f.PFDaCodiceCatastaleACodiceFiscaleToolStripMenuItem.PerformClick()
-        Assert.Equal("8|PF01/0220/D040|100.00|200.00|", Righe()(2))
+        Assert.Equal("8|PF01/0220/D040|100.00|200.00||PF01 PALO|", Righe()(2))
         Assert.Equal(Split(Libretto, vbCrLf).Skip(3), Righe().Skip(3))
     End Sub
 

@@ -110,6 +110,8 @@ Public Class PregeoTests
         Assert.Equal(Testo(Zero, Nove, Rilievo), File.ReadAllText(Path.Combine(Dati, "101234.DAT")))
         Assert.Equal(Testo(Zero, Nove, Rilievo), Attendi("IMPORTA_LIBRETTO.TXT"))
         Dim INI As String() = File.ReadAllLines(Path.Combine(Drive, "pregeo", "PREGEO.INI"))
+        ' Written as Pregeo's other files, with no byte-order mark before its first line.
+        Assert.Equal(CByte(AscW(";"c)), File.ReadAllBytes(Path.Combine(Drive, "pregeo", "PREGEO.INI"))(0))
         For Each Voce As String In {"Versione=PREGEO 10.00-G,APAG 2.12", "Cognome=ROSSI", "Nome=MARIO", "Qualifica=GEOMETRA", "Provincia=PADOVA",
                                     "CodiceFiscale=RSSMRA60A01G224X", "NumeroIscrizione=1234", "Email=rossi@example.it", "Telefono=049123456"}
             Assert.Contains(Voce, INI)

@@ -311,6 +311,8 @@ Partial Public Class Form1
     ''' Each click opens the owner editor in Notepad and blocks until it is closed.
     ''' </summary>
     Private Sub ListBox2_Click(sender As Object, e As EventArgs) Handles ListBox2.Click
+        ' Under Mono the list keeps the mouse while Notepad runs: a click there would reach it.
+        ListBox2.Capture = False
         ModificaDirettaTitolari()
     End Sub
 

@@ -176,9 +176,9 @@ Partial Public Class Form1
     End Sub
 
     ''' <summary>
-    ''' Rewrites through Cambia every PF name (a field starting with "PF") of the survey rows 1, 2,
-    ''' 3, 7 and 8, once row 0 has given the foglio and the comune. The census model and the
-    ''' proposal that follow are no survey rows.
+    ''' Rewrites through Cambia every PF name (a name starting with "PF": field 1 of the survey
+    ''' rows 1, 2 and 8, any field of rows 3 and 7), once row 0 has given the foglio and the comune.
+    ''' Descriptions stay. The census model and the proposal that follow are no survey rows.
     ''' </summary>
     Private Sub CambiaNomiPF(Cambia As Func(Of String, String))
         If NessunLibretto() Then Exit Sub
@@ -198,7 +198,9 @@ Partial Public Class Form1
             Dim Campi() As String = Split(Righe(I), "|")
             Select Case Campi(0)
                 Case "1", "2", "3", "7", "8"
-                    For J As Integer = 1 To UBound(Campi)
+                    ' Rows 3 and 7 are lists of points; the others name their point in field 1.
+                    Dim Ultimo As Integer = If(Campi(0) = "3" OrElse Campi(0) = "7", UBound(Campi), Math.Min(1, UBound(Campi)))
+                    For J As Integer = 1 To Ultimo
                         If UCase(Campi(J)).StartsWith("PF") Then Campi(J) = Cambia(Campi(J))
                     Next
                     Righe(I) = Join(Campi, "|")
@@ -221,6 +223,15 @@ Partial Public Class Form1
             "Exec=env MONO_IOMAP=all ""PATH=" & Application.StartupPath & ":" & Environment.GetEnvironmentVariable("PATH") & """ mono """ & Application.ExecutablePath & """" & vbLf &
             "Path=" & Application.StartupPath & vbLf & "Terminal=false" & vbLf)
         MsgBox("Fatto!")
+    End Sub
+
+    ''' <summary>
+    ''' Enter starts a row as the routines split them, with CrLf (Mono's multiline box puts a bare LF).
+    ''' </summary>
+    Private Sub TextBox1_KeyDown(sender As Object, e As KeyEventArgs) Handles TextBox1.KeyDown
+        If e.KeyCode <> Keys.Enter Then Exit Sub
+        TextBox1.SelectedText = vbCrLf
+        e.SuppressKeyPress = True
     End Sub
 
     ''' <summary>True, once the user is told, when the window holds no booklet.</summary>

@@ -38,6 +38,8 @@ Partial Public Class Form1
         ' Under Mono the box that the vertical tool strip hosts is left 1 pixel wide.
         ToolStripTextBox1.TextBox.Bounds = ToolStripTextBox1.Bounds
 
+        ' Placed here, not centred after Load (Mono centres a CenterScreen window after its Load).
+        StartPosition = FormStartPosition.Manual
         ' A negative saved position, e.g. from a monitor no longer attached, is clamped to 0 so
         ' the window stays reachable.
         If Val(GetSetting("OK_GeoMappa", NomeEXE, "TOP")) < 0 Then

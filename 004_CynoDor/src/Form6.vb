@@ -46,4 +46,22 @@ Public Class Form6
     Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
         Me.Close()
     End Sub
+
+    ''' <summary>
+    ''' However the dialog ends: a booklet shown without its tagged rows (EstraiDatiDaLibretto keeps
+    ''' them in LibrettoSplit) gets them back after its rows, for EstraiDatiDaLibretto to take
+    ''' again once the dialog is closed. A booklet that still holds them (at start) keeps its own.
+    ''' </summary>
+    Private Sub Form6_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        If InStr(Form1.TextBox1.Text, "6|<") > 0 Then Exit Sub
+        Dim Etichettate As New List(Of String)
+        With LibrettoSplit
+            For Each Voce As String() In {({"EMP", .EstrattoNome}), ({"FIS", .TecnicoCodiceFiscale}), ({"ISC", .TecnicoNumeroIscrizione}),
+                    ({"MAI", .TecnicoEmail}), ({"TEL", .TecnicoTelefono})}
+                If Voce(1) <> "" Then Etichettate.Add("6|<" & Voce(0) & ">" & Voce(1) & "|")
+            Next
+            Etichettate.AddRange(RigheLibretto(.Titolari).Select(Function(t) "6|<TIT>" & t & "|"))
+        End With
+        If Etichettate.Count > 0 Then Form1.TextBox1.Text = UnisciRighe(RigheLibretto(Form1.TextBox1.Text).Concat(Etichettate).ToList())
+    End Sub
 End Class

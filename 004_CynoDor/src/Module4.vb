@@ -58,8 +58,12 @@ Public Module Module4
         Next
     End Sub
 
-    ''' <summary>The technician of the booklet (LibrettoSplit) into the [Tecnico] keys of Pregeo's INI.</summary>
+    ''' <summary>
+    ''' The technician of the booklet (LibrettoSplit) into the [Tecnico] keys of Pregeo's INI; the
+    ''' demo writes nothing into Pregeo, as SalPregeo and SalvaElaboraConPregeo.
+    ''' </summary>
     Public Sub SalvaTecnicoInPregeoINI()
+        If Logato = 10 Then Exit Sub
         Dim Righe As List(Of String) = Split(Replace(My.Computer.FileSystem.ReadAllText(FileINIPregeo()), vbCr, ""), vbLf).ToList()
         If Righe.Last() = "" Then Righe.RemoveAt(Righe.Count - 1)
         With LibrettoSplit
@@ -70,7 +74,7 @@ Public Module Module4
                 If I < 0 Then Righe.Add(Voce(0) & "=" & Voce(1)) Else Righe(I) = Voce(0) & "=" & Voce(1)
             Next
         End With
-        My.Computer.FileSystem.WriteAllText(FileINIPregeo(), Join(Righe.ToArray(), vbCrLf) & vbCrLf, False, Encoding.Default)
+        My.Computer.FileSystem.WriteAllText(FileINIPregeo(), Join(Righe.ToArray(), vbCrLf) & vbCrLf, False, Encoding.ASCII)
     End Sub
 
     ''' <summary>The booklet, without its tagged rows, as NomeLibrettoDat.DAT in Pregeo's dati folder.</summary>
