@@ -174,7 +174,7 @@ Public Class LibrettoTests
 
     <Fact>
     Public Sub C11_Nuovo_RigheZeroNoveConIlTecnico()
-        Dim f = Principale(Corpo)
+        Dim f = Principale(Corpo & Etichette)
         LibrettoSplit.TecnicoCognome = "ROSSI" : LibrettoSplit.TecnicoNome = "MARIO"
         LibrettoSplit.TecnicoQualifica = "GEOMETRA" : LibrettoSplit.TecnicoProvincia = "PADOVA"
         ConDialogo(Of Form6)(Sub() f.ToolStripMenuItem5.PerformClick(), Sub(d) d.Close())

@@ -112,6 +112,7 @@ Partial Public Class Form1
         End With
 
         Form6.ShowDialog()
+        EstraiDatiDaLibretto()
         TextBox1.SelectionStart = Len(TextBox1.Text)
 
     End Sub
