@@ -177,8 +177,9 @@ Public Class FormRTF
 
             Using printProcess As Process = Process.Start(startInfo)
                 ' WaitForExit returns False after 8000 ms but does not stop the process. The
-                ' completion message is shown either way.
-                printProcess.WaitForExit(8000) ' Timeout di 8 secondi
+                ' completion message is shown either way, also when a program already running
+                ' takes the file and Start gives no process.
+                If printProcess IsNot Nothing Then printProcess.WaitForExit(8000) ' Timeout di 8 secondi
             End Using
 
             ' Mostra il messaggio di completamento con il percorso del file RTF salvato
@@ -241,7 +242,7 @@ Public Class FormRTF
         ' A right-click reuses the File drop-down as a context menu.
         If e.Button = MouseButtons.Right Then
             ' Mostra il menu FILE quando si clicca con il tasto destro
-            FILEToolStripMenuItem.DropDown.Show(RichTextBox1, Cursor.Position)
+            FILEToolStripMenuItem.DropDown.Show(RichTextBox1, e.Location)
         End If
     End Sub
 
@@ -279,6 +280,7 @@ Public Class FormRTF
             Clipboard.Clear()
 
             img.Dispose() ' Rilascia l'immagine originale
+            resizedImg.Dispose()
         Else
             MessageBox.Show("Seleziona prima l'immagine all'interno della RichTextBox.", "Nessuna immagine selezionata", MessageBoxButtons.OK, MessageBoxIcon.Warning)
         End If
@@ -302,7 +304,7 @@ Public Class FormRTF
         ' Inserisce tante righe vuote prima della posizione del cursore
         Dim numeroDiRighe As Integer = 3 ' Numero di righe da inserire
         Dim righeVuote As String = ""
-        ' Three Environment.NewLine strings make righeVuote 6 characters long.
+        ' Three Environment.NewLine strings; the box keeps each as a single character.
         For i As Integer = 1 To numeroDiRighe
             righeVuote += Environment.NewLine
         Next
@@ -311,7 +313,7 @@ Public Class FormRTF
         RichTextBox1.SelectedText = righeVuote
 
         ' Sposta il cursore dopo le righe inserite
-        RichTextBox1.SelectionStart = righeVuote.Length
+        RichTextBox1.SelectionStart = numeroDiRighe
     End Sub
 
     Private Sub ImportaImmagineToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ImportaImmagineToolStripMenuItem.Click

@@ -55,7 +55,7 @@ Public Class MisurateTests
     Public Sub M2_SqmAssente_ElencaSoloIRecordConMenoNovemila()
         Dim f = Statistiche(Dodici)
         f.ToolStripButton2.PerformClick()
-        Assert.Equal({Dodici(1), Dodici(7)}, Elenco(f))
+        Assert.Equal({"SQM Assente -9999.000" & vbCrLf, "----", Dodici(1), Dodici(7)}, Elenco(f))
     End Sub
 
     <Fact>
@@ -78,6 +78,14 @@ Public Class MisurateTests
         Assert.Equal({"Distanza Massima     ", righe(3),
                       "Distanza Minima > 10 ", righe(3),
                       "Distanza Minima > 0  ", righe(3)}, Elenco(f))
+
+        ' A record 3 without a distance above 0 gives way to the records that have one.
+        righe = Dodici.Select(Function(r, i) If(i = 3, Dodici(1), If(i = 1, Dodici(3), r))).ToArray()
+        f = Statistiche(righe)
+        f.ToolStripButton1.PerformClick()
+        Assert.Equal({"Distanza Massima     ", Dodici(8),
+                      "Distanza Minima > 10 ", Dodici(6),
+                      "Distanza Minima > 0  ", Dodici(9)}, Elenco(f))
     End Sub
 
     <Fact>
@@ -124,7 +132,7 @@ Public Class MisurateTests
         ' The stand-in notes the file it was handed, which it opens.
         Dim Consegnato As String() = Attendi("ospiti.log").Trim().Split("|"c)
         Assert.Equal("/NOTEPAD.EXE", Consegnato(0))
-        Assert.Equal(Dodici(1) & vbCrLf & Dodici(7) & vbCrLf, File.ReadAllText(Consegnato(1)))
+        Assert.Equal("SQM Assente -9999.000" & vbCrLf & vbCrLf & "----" & vbCrLf & Dodici(1) & vbCrLf & Dodici(7) & vbCrLf, File.ReadAllText(Consegnato(1)))
     End Sub
 
     <Fact>

@@ -40,7 +40,6 @@ Public Class Form2
         ' before it. With no matches, nothing is added.
         elenco = Split(risultato, vbCrLf, -1, Microsoft.VisualBasic.CompareMethod.Binary)
 
-        ListBox1.Items.Clear()
         For i = 0 To UBound(elenco) - 1
             ListBox1.Items.Add(elenco(i))
         Next
@@ -80,11 +79,12 @@ Public Class Form2
                 distanzamax = Val(Distanza)
                 DArmonicaRec = Form1.Lista1(maxrec)
             End If
-            If Val(Distanza) > 10 And Val(Distanza) < DMaggiore10 Then
+            ' A seed that is not itself above 10 (or 0) gives way to the first distance that is.
+            If Val(Distanza) > 10 And (Val(Distanza) < DMaggiore10 Or DMaggiore10 <= 10) Then
                 DMaggiore10 = Val(Distanza)
                 DMaggiore10Rec = Form1.Lista1(maxrec)
             End If
-            If Val(Distanza) > 0 And Val(Distanza) < DmaggiorediZero Then
+            If Val(Distanza) > 0 And (Val(Distanza) < DmaggiorediZero Or DmaggiorediZero <= 0) Then
                 DmaggiorediZero = Val(Distanza)
                 DMaggiorediZeroRec = Form1.Lista1(maxrec)
             End If

@@ -109,13 +109,17 @@ Friend Module Ambiente
         Next
     End Sub
 
-    ''' <summary>Types the next chosen file into Mono's file dialog and confirms, or cancels.</summary>
+    ''' <summary>
+    ''' Types the next chosen file into Mono's file dialog and confirms, or cancels. A folder
+    ''' dialog, which has no name field, is confirmed on the folder that its SelectedPath gave it.
+    ''' </summary>
     Private Sub Rispondi(Finestra As Form)
         Dim Controlli As Control() = Tutti(Finestra).ToArray()
         Dim Campo As ComboBox = Controlli.OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown AndAlso c.GetType() Is GetType(ComboBox))
-        Dim Conferma As Button = Controlli.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save")
-        If FileScelti.Count > 0 AndAlso Campo IsNot Nothing AndAlso Conferma IsNot Nothing Then
-            Campo.Text = FileScelti.Dequeue()
+        Dim Conferma As Button = Controlli.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save" OrElse (Campo Is Nothing AndAlso b.Text = "OK"))
+        If FileScelti.Count > 0 AndAlso Conferma IsNot Nothing Then
+            Dim Scelto As String = FileScelti.Dequeue()
+            If Campo IsNot Nothing Then Campo.Text = Scelto
             Conferma.PerformClick()
         Else
             Finestra.DialogResult = DialogResult.Cancel

@@ -196,6 +196,13 @@ Public Class LibrettoTests
         FileScelti.Enqueue(Salvato)
         f.ToolStripButton16.PerformClick()
         Assert.Equal(Corpo & "6|<TIT>BIANCHI LUIGI|" & vbCrLf & "6|<TIT>VERDI ANNA|" & vbCrLf, File.ReadAllText(Salvato))
+
+        ' A last row without its line break is saved too.
+        f.TextBox1.Text = Corpo & "7|200|201|"
+        Salvato = Path.Combine(Cartella, "salvato2.dat")
+        FileScelti.Enqueue(Salvato)
+        f.ToolStripButton16.PerformClick()
+        Assert.Equal(Corpo & "7|200|201|" & vbCrLf, File.ReadAllText(Salvato))
     End Sub
 
     <Fact>
@@ -254,6 +261,11 @@ Public Class LibrettoTests
             "6|---|" & vbCrLf & "8|PF01|1|2|" & vbCrLf, f.TextBox1.Text)
         f.ToolStripButton23.PerformClick()
         Assert.Equal(Libretto, f.TextBox1.Text)
+
+        ' A row 4 right before the first row 7: each heads its own block, with one separator.
+        f.TextBox1.Text = Zero & vbCrLf & Nove & vbCrLf & "4|G1|" & vbCrLf & "7|A|B|" & vbCrLf
+        f.ToolStripButton22.PerformClick()
+        Assert.Equal(Zero & vbCrLf & Nove & vbCrLf & "6|---|" & vbCrLf & "4|G1|" & vbCrLf & "6|---|" & vbCrLf & "7|A|B|" & vbCrLf, f.TextBox1.Text)
     End Sub
 
     <Fact>
@@ -340,5 +352,10 @@ Public Class LibrettoTests
             {LibrettoSplit.EstrattoNome, LibrettoSplit.TecnicoCodiceFiscale, LibrettoSplit.Titolari})
         f.RicomponiLibretto()
         Assert.Equal(Ricomposto, LibrettoSplit.Libretto)
+
+        ' A last row without its line break stays a row of its own before the tagged rows.
+        f.TextBox1.Text = Corpo & "7|200|201|"
+        f.RicomponiLibretto()
+        Assert.StartsWith(Corpo & "7|200|201|" & vbCrLf & "6|<EMP>ESTR1.EMP|" & vbCrLf, LibrettoSplit.Libretto)
     End Sub
 End Class

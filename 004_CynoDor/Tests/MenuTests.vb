@@ -3,7 +3,8 @@ Imports Xunit
 
 ''' <summary>
 ''' The main window's menu and toolbar entries that no code handled (jobs C6, C7, C12, C18, C20,
-''' C23, C27, C29, C30, C32, C34), each through Form1's own entry as the program joins it.
+''' C23, C27, C29, C30, C32, C34), and Da SpyPreIII (C8) and Copia censuario (C23), each through
+''' Form1's own entry as the program joins it.
 ''' </summary>
 Public Class MenuTests
     Implements IDisposable
@@ -119,6 +120,16 @@ Public Class MenuTests
     End Sub
 
     <Fact>
+    Public Sub C8_DaSpyPre_RigheDelLibretto_AncheLUltima()
+        Dim NomeFile As String = Path.Combine(Cartella, "storico.DAT")
+        ' The last record has no line break after it.
+        File.WriteAllText(NomeFile, "<TESTATA>,X" & vbCrLf & "<LIBRETTO>,0|101210|1|" & vbCrLf & "<LIBRETTO>,1|100|1.55||")
+        FileScelti.Enqueue(NomeFile)
+        f.DaSpyPreIIIStoricoLibrettiToolStripMenuItem.PerformClick()
+        Assert.Equal("0|101210|1|" & vbCrLf & "1|100|1.55||" & vbCrLf, f.TextBox1.Text)
+    End Sub
+
+    <Fact>
     Public Sub C7_Sdr20_DialogoAnnullato_NonCambiaNulla()
         f.SOKKIASET5XSDR20ToolStripMenuItem.PerformClick()
         Assert.Equal(Libretto, f.TextBox1.Text)
@@ -178,6 +189,17 @@ Public Class MenuTests
         f.AggiornaFormatoDataToolStripMenuItem.PerformClick()
         Assert.Equal("0|1012|1|", f.TextBox1.Text)
         Assert.Equal("Data errata! 1012", Messaggi.Single())
+    End Sub
+
+    <Fact>
+    Public Sub C23_CopiaCensuario_RigheDiSettantaCaratteri()
+        Dim Censuario As String() = {"1|0220|125|SEMINATIVO|".PadRight(69) & "|", "1|0220|126|BOSCO|".PadRight(69) & "|"}
+        ' The last of them has no line break after it.
+        f.TextBox1.Text = Libretto & Censuario(0) & vbCrLf & Censuario(1)
+        f.CopiaCensuarioPerFoglioElettronicoToolStripMenuItem.PerformClick()
+        Dim Atteso As String = Replace(Censuario(0) & vbCrLf & Censuario(1) & vbCrLf, "|", vbTab)
+        Assert.Equal({Atteso}, Messaggi)
+        Assert.Equal(Atteso, Clipboard.GetText())
     End Sub
 
     <Fact>

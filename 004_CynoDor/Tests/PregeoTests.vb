@@ -154,20 +154,26 @@ Public Class PregeoTests
         f.AssociaTitolariToolStripMenuItem.PerformClick()
         Assert.Equal({"Fatto!"}, Messaggi)
         Assert.Equal(Testo("6|DITTA|1|BIANCHI ANNA|BNCNNA65B41G224Y|", "ROSSI MARIO", "VERDI LUCA"), File.ReadAllText(Path.Combine(Dati, "101234.INT")))
+
+        ' Accented letters come back from Notepad as they went.
+        f.ListBox2.Items.Add("VERDI NICCOLÒ")
+        f.ModificaDirettaToolStripMenuItem.PerformClick()
+        Assert.Equal("VERDI NICCOLÒ", f.ListBox2.Items.Cast(Of String).Last())
     End Sub
 
     <Fact>
     Public Sub C24_RelazioneTecnica_SalvaRigheSeiEAnnullaLasciaIlLibretto()
-        Dim f As Form1 = Principale(Testo(Zero, Nove, Rilievo, "6|***** Relazione Tecnica *****|", "6|Prima riga.|", "8|201|1000.000|2000.000||"))
+        Dim f As Form1 = Principale(Testo(Zero, Nove, Rilievo, "6|***** Relazione Tecnica *****|", "6|Prima riga, già fatta.|", "8|201|1000.000|2000.000||"))
         Dim Letto As String = Nothing
         ConDialogo(Of Relazione_Tecnica)(Sub() f.ToolStripButton25.PerformClick(),
                                          Sub(d)
                                              Letto = d.TextBox1.Text
-                                             d.TextBox1.Text = "Prima riga." & vbCrLf & vbCrLf & "Seconda riga."
+                                             d.TextBox1.Text = "Prima riga, già fatta." & vbCrLf & vbCrLf & "Seconda riga, più breve."
                                              d.ToolStripButton1.PerformClick()
                                          End Sub)
-        Assert.Equal("Prima riga." & vbCrLf, Letto)
-        Dim Atteso As String = Testo(Zero, Nove, Rilievo, "6|***** Relazione Tecnica *****|", "6|Prima riga.|", "6|Seconda riga.|", "8|201|1000.000|2000.000||")
+        ' Accented letters reach the dialog and the booklet as they are.
+        Assert.Equal("Prima riga, già fatta." & vbCrLf, Letto)
+        Dim Atteso As String = Testo(Zero, Nove, Rilievo, "6|***** Relazione Tecnica *****|", "6|Prima riga, già fatta.|", "6|Seconda riga, più breve.|", "8|201|1000.000|2000.000||")
         Assert.Equal(Atteso, f.TextBox1.Text)
         ConDialogo(Of Relazione_Tecnica)(Sub() f.ToolStripButton25.PerformClick(),
                                          Sub(d)
@@ -180,22 +186,35 @@ Public Class PregeoTests
     <Fact>
     Public Sub C28_Archivi_DitteParticelleDaEstrattiEApri()
         Const Ditta As String = "6|DITTA|1|ROSSI MARIO|RSSMRA60A01G224X|"
-        Dim f As Form1 = Principale(Testo(Zero, Nove, Rilievo, "6|PARTICELLA|0220|125|", Ditta))
+        Dim Risorse As String = Path.Combine(Cartella, "risorse")
+        ' A row 0 that stops before the foglio names no archive: nothing is archived.
+        Dim f As Form1 = Principale(Testo("0|10122010|1234|D040", Nove, Ditta))
+        f.ToolStripMenuItem2.PerformClick()
+        f.ArchiviaParticelleToolStripMenuItem1.PerformClick()
+        Assert.Empty(Directory.GetFiles(Risorse, "*-D040*"))
+
+        f.TextBox1.Text = Testo(Zero, Nove, Rilievo, "6|PARTICELLA|0220|125|", Ditta)
         f.ToolStripMenuItem2.PerformClick()
         f.ToolStripMenuItem2.PerformClick()
         f.ArchiviaParticelleToolStripMenuItem1.PerformClick()
-        Dim Risorse As String = Path.Combine(Cartella, "risorse")
-        Assert.Equal(Testo(Ditta, Ditta), File.ReadAllText(Path.Combine(Risorse, "DITTE-D040-0220.txt")))
+        Assert.Equal(Testo(Ditta), File.ReadAllText(Path.Combine(Risorse, "DITTE-D040-0220.txt")))
 
         Dim Cartella_EMP As String = Directory.CreateDirectory(Path.Combine(Cartella, "emp")).FullName
         File.WriteAllText(Path.Combine(Cartella_EMP, "A.EMP"), Testo("0|15032024|T1|D040|0220|", Ditta, "6|DITTA|2|BIANCHI ANNA|X|", "6|PARTICELLA|0220|126|"))
         File.WriteAllText(Path.Combine(Cartella_EMP, "B.emp"), Testo("0|15032024|T2|D040|0221|", "6|DITTA|3|NERI ADA|Y|", "6|DITTA|3|NERI ADA|Y|"))
         File.WriteAllText(Path.Combine(Cartella_EMP, "C.EMP"), Testo("0|15032024|AUTOALLESTITO|D040|0220|", "6|DITTA|4|GIALLI UGO|Z|"))
         File.WriteAllText(Path.Combine(Cartella_EMP, "D.TXT"), Testo("0|15032024|T4|D040|0220|", "6|DITTA|5|BLU EVA|W|"))
-        ' Ambiente cancels the folder dialog; the code reads the folder it stands on.
         f.FolderBrowserDialog1.SelectedPath = Cartella_EMP
+        ' An archive that cannot be read (here another program holds it, letting none read it)
+        ' is left as it was.
+        Using Occupato As New FileStream(Path.Combine(Risorse, "DITTE-D040-0220.txt"), FileMode.Open, FileAccess.Read, FileShare.Write)
+            FileScelti.Enqueue(Cartella_EMP)
+            f.ArchivioDaEstrattiToolStripMenuItem.PerformClick()
+        End Using
+        Assert.Equal(Testo(Ditta), File.ReadAllText(Path.Combine(Risorse, "DITTE-D040-0220.txt")))
+        FileScelti.Enqueue(Cartella_EMP)
         f.ArchivioDaEstrattiToolStripMenuItem.PerformClick()
-        Assert.Equal(Testo(Ditta, Ditta, "6|DITTA|2|BIANCHI ANNA|X|"), File.ReadAllText(Path.Combine(Risorse, "DITTE-D040-0220.txt")))
+        Assert.Equal(Testo(Ditta, "6|DITTA|2|BIANCHI ANNA|X|"), File.ReadAllText(Path.Combine(Risorse, "DITTE-D040-0220.txt")))
         Assert.Equal(Testo("6|PARTICELLA|0220|125|", "6|PARTICELLA|0220|126|"), File.ReadAllText(Path.Combine(Risorse, "PARTICELLE-D040-0220.txt")))
         Assert.Equal(Testo("6|DITTA|3|NERI ADA|Y|"), File.ReadAllText(Path.Combine(Risorse, "DITTE-D040-0221.txt")))
 

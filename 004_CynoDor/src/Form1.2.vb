@@ -28,7 +28,7 @@ Partial Public Class Form1
         EsplodePerRiga = Split(Testo, vbCrLf)
         Dim EsplodeRif
         EsplodeRif = Split(EsplodePerRiga(0), "|")
-        If UBound(EsplodeRif) < 2 Then
+        If UBound(EsplodeRif) < 4 Then
             Exit Sub
         End If
 
@@ -42,12 +42,11 @@ Partial Public Class Form1
         End If
         Dim i As Long
 
-        ' The last piece after the final vbCrLf is not examined. For text ending in vbCrLf, that
-        ' piece is the empty tail.
-        For i = 0 To UBound(EsplodePerRiga) - 1
-            ' Unlike the folder import, matching lines are appended even if the archive already
-            ' holds them.
-            If InStr(EsplodePerRiga(i), "6|DITTA|") > 0 Then
+        ' The last piece, after the final vbCrLf, is examined too: it is the last row of a text
+        ' that does not end in vbCrLf.
+        For i = 0 To UBound(EsplodePerRiga)
+            ' As in the folder import, a row that the archive already holds is not added again.
+            If InStr(EsplodePerRiga(i), "6|DITTA|") > 0 And InStr(vbCrLf & ArchivioDitte, vbCrLf & EsplodePerRiga(i) & vbCrLf) = 0 Then
                 ArchivioDitte = ArchivioDitte & EsplodePerRiga(i) & vbCrLf
             End If
         Next
@@ -75,7 +74,7 @@ Partial Public Class Form1
         EsplodePerRiga = Split(Testo, vbCrLf)
         Dim EsplodeRif
         EsplodeRif = Split(EsplodePerRiga(0), "|")
-        If UBound(EsplodeRif) < 2 Then
+        If UBound(EsplodeRif) < 4 Then
             Exit Sub
         End If
 
@@ -88,8 +87,8 @@ Partial Public Class Form1
         End If
         Dim i As Long
 
-        For i = 0 To UBound(EsplodePerRiga) - 1
-            If InStr(EsplodePerRiga(i), "6|PARTICELLA|") > 0 Then
+        For i = 0 To UBound(EsplodePerRiga)
+            If InStr(EsplodePerRiga(i), "6|PARTICELLA|") > 0 And InStr(vbCrLf & ArchivioDitte, vbCrLf & EsplodePerRiga(i) & vbCrLf) = 0 Then
                 ArchivioDitte = ArchivioDitte & EsplodePerRiga(i) & vbCrLf
             End If
         Next
@@ -114,12 +113,12 @@ Partial Public Class Form1
     End Function
     Sub CreaArchivioDaEstratti()
         ' Any error, such as an unreadable file, moves on to the next statement instead of
-        ' stopping the import.
+        ' stopping the import; an archive that cannot be read is left as it is.
         On Error Resume Next
         Dim Cartella As String
         FolderBrowserDialog1.Description = "Seleziona la cartella con Estratti.EMP"
 
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
         Dim Testo As String
 
         Dim i As Long
@@ -131,9 +130,8 @@ Partial Public Class Form1
         ListBox1.Items.Clear()
 
         For Each Fl As String In My.Computer.FileSystem.GetFiles(Cartella)
-            ' This is a case-insensitive match anywhere in the full path, not only at the
-            ' extension.
-            If InStr(UCase(Fl), ".EMP") <> 0 Then
+            ' The extension, in any case.
+            If UCase(System.IO.Path.GetExtension(Fl)) = ".EMP" Then
                 ListBox1.Items.Add(Fl)
 
             End If
@@ -148,9 +146,9 @@ Partial Public Class Form1
             Dim EsplodePerRiga
             EsplodePerRiga = Split(Testo, vbCrLf)
             Dim EsplodeRif
-            ' Appending "|||" guarantees indices 3 and 4 exist even for a short header. For
-            ' example, "A|B" becomes "A|B|||", which splits into five fields, so index 4 is "".
-            EsplodeRif = Split(EsplodePerRiga(0) & "|||", "|")
+            ' Appending "||||" guarantees indices 3 and 4 exist even for a short header. For
+            ' example, "A" becomes "A||||", which splits into five fields, so index 4 is "".
+            EsplodeRif = Split(EsplodePerRiga(0) & "||||", "|")
 
             ' Files whose header mentions AUTOALLESTITO are left out of both passes.
             If InStr(EsplodePerRiga(0), "AUTOALLESTITO") > 0 Then
@@ -161,14 +159,15 @@ Partial Public Class Form1
                 Continue For
             End If
             If Dir(PercorsoDitte, FileAttribute.Normal) <> "" Then
+                Err.Clear()
                 ArchivioDitte = My.Computer.FileSystem.ReadAllText(PercorsoDitte)
+                If Err.Number <> 0 Then Continue For
             End If
 
             For iCarD = 0 To UBound(EsplodePerRiga) - 1
                 If InStr(EsplodePerRiga(iCarD), "6|DITTA|") > 0 Then
-                    ' Duplicates are found by substring. A line already contained anywhere in the
-                    ' archive text, even inside a longer line, is not added again.
-                    If InStr(ArchivioDitte, EsplodePerRiga(iCarD)) > 0 Then
+                    ' A line that the archive already holds as a whole line is not added again.
+                    If InStr(vbCrLf & ArchivioDitte, vbCrLf & EsplodePerRiga(iCarD) & vbCrLf) > 0 Then
                     Else
                         ArchivioDitte = ArchivioDitte & EsplodePerRiga(iCarD) & vbCrLf
                     End If
@@ -191,7 +190,7 @@ Partial Public Class Form1
             Dim EsplodePerRiga
             EsplodePerRiga = Split(Testo, vbCrLf)
             Dim EsplodeRif
-            EsplodeRif = Split(EsplodePerRiga(0) & "|||", "|")
+            EsplodeRif = Split(EsplodePerRiga(0) & "||||", "|")
 
             If InStr(EsplodePerRiga(0), "AUTOALLESTITO") > 0 Then
                 Continue For
@@ -201,12 +200,14 @@ Partial Public Class Form1
                 Continue For
             End If
             If Dir(PercorsoParticelle, FileAttribute.Normal) <> "" Then
+                Err.Clear()
                 ArchivioDitte = My.Computer.FileSystem.ReadAllText(PercorsoParticelle)
+                If Err.Number <> 0 Then Continue For
             End If
 
             For iCarD = 0 To UBound(EsplodePerRiga) - 1
                 If InStr(EsplodePerRiga(iCarD), "6|PARTICELLA|") > 0 Then
-                    If InStr(ArchivioDitte, EsplodePerRiga(iCarD)) > 0 Then
+                    If InStr(vbCrLf & ArchivioDitte, vbCrLf & EsplodePerRiga(iCarD) & vbCrLf) > 0 Then
                     Else
                         ArchivioDitte = ArchivioDitte & EsplodePerRiga(iCarD) & vbCrLf
                     End If

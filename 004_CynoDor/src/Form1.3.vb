@@ -55,6 +55,7 @@ Partial Public Class Form1
 						' The UI waits here until OK_Estratti closes, so its result file is
 						' complete before it is read.
 						pro.WaitForExit()
+						pro.Dispose()
 
 						If Dir(CartellaOK_Geo + "\TEMP\ESTRATTOASSOCIATO.txt") <> "" Then
 							Dim Iof As String = My.Computer.FileSystem.ReadAllText(CartellaOK_Geo + "\TEMP\ESTRATTOASSOCIATO.txt")
@@ -241,6 +242,9 @@ Partial Public Class Form1
 			MsgBox("Occio!" & vbNewLine & "Non è presente nessun Libretto!")
 			Exit Sub
 		End If
+		' The last row is ended too, so that the loop below, which stops before the piece after the
+		' last line break, keeps it.
+		If Not Cosa.EndsWith(vbNewLine) Then Cosa &= vbNewLine
 
 #Disable Warning BC42016 ' Conversione implicita da 'Generic.IEnumerable(Of Char)' a 'Object'.
 		Vettore = Split(Cosa, vbNewLine)

@@ -35,8 +35,7 @@ Partial Public Class Form1
             If InStr(min(I), "***** Relazione") > 0 Then min(I) = "6|---|" & vbCrLf & min(I)
 
             ' Once a separator is prepended, this element starts with "6|", so Val reads it as 6
-            ' in the loops below. A "4|" line that got a separator here counts as type 6 from then
-            ' on.
+            ' in the loops below; the type-7 loop reads the row's own type without it.
             If Mid(min(I), 1, 2) = "1|" Then min(I) = "6|---|" & vbCrLf & min(I)
             If Mid(min(I), 1, 2) = "4|" Then min(I) = "6|---|" & vbCrLf & min(I)
             If InStr(min(I), "6|Dati per ag") > 0 Then min(I) = "6|---|" & vbCrLf & min(I)
@@ -46,7 +45,7 @@ Partial Public Class Form1
             ' separator goes above that line instead, so the type-6 line stays with the type-7
             ' block.
             If Val(min(I)) = 7 Then
-                If Val(min(I - 1)) = 6 Then
+                If Val(Replace(min(I - 1), "6|---|" & vbCrLf, "")) = 6 Then
                     min(I - 1) = "6|---|" & vbCrLf & min(I - 1)
                     Exit For
                 Else
@@ -187,9 +186,8 @@ Partial Public Class Form1
             .Titolari = Replace(.Titolari, "  ", " ")
             .Titolari = Replace(.Titolari, "  ", " ")
             .Titolari = Replace(.Titolari, vbCrLf & vbCrLf, vbCrLf)
-            ' With ASCII encoding, characters outside ASCII, such as accented letters, are written
-            ' as "?".
-            My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Temp_Titolari.TXT", .Titolari, False, System.Text.Encoding.ASCII)
+            ' In UTF-8, which ReadAllText reads back below, accented letters stay as they are.
+            My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Temp_Titolari.TXT", .Titolari, False, System.Text.Encoding.UTF8)
             Dim ed As String
             ed = CartellaOK_Geo & "\temp\Temp_Titolari.TXT"
             Dim x As Process
@@ -275,7 +273,7 @@ Partial Public Class Form1
         With LibrettoSplit
             .Libretto = TextBox1.Text
             EsplodiLibretto()
-            My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", .Relazione, False, System.Text.Encoding.ASCII)
+            My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", .Relazione, False, System.Text.Encoding.UTF8)
             Relazione_Tecnica.ShowDialog()
             .Relazione = My.Computer.FileSystem.ReadAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt")
             ' The booklet is rebuilt from its sections in this fixed order, with the report

@@ -318,6 +318,8 @@ Partial Public Class Form1
         If Logato = 10 Then Exit Sub
         With LibrettoSplit
             SoloLibretto = TextBox1.Text
+            ' A last row without its line break would run into the first tagged row.
+            If SoloLibretto <> "" And Not SoloLibretto.EndsWith(vbCrLf) Then SoloLibretto &= vbCrLf
             .SoloLibretto = SoloLibretto
             .EstrattoNome = Replace(.EstrattoNome, "6|<EMP>", "")
 

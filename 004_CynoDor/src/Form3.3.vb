@@ -50,6 +50,7 @@ Partial Public Class Form3
                         ' is complete.
                         Dim proc As Process = Process.Start(Application.StartupPath & "\OK_Estratti.exe", "ASSOCIA")
                         proc.WaitForExit()
+                        proc.Dispose()
 
                         If Dir(CartellaOK_Geo & "\TEMP\ESTRATTOASSOCIATO.txt") <> "" Then
                             With My.Computer.FileSystem
@@ -240,12 +241,14 @@ Partial Public Class Form3
             MsgBox("Occio!" & vbCrLf & "Non è presente nessun Libretto!")
             Exit Sub
         End If
+        ' The last row is ended too, so that the loop below keeps it.
+        If Not LoStr.EndsWith(vbCrLf) Then LoStr &= vbCrLf
 
         Vettore = Split(LoStr, vbCrLf)
         Dim n As Integer
         Dim Testo As String
 
-        ' The last split element is skipped, as in SalvaElaboraConPregeo.
+        ' The last split element, empty, is skipped, as in SalvaElaboraConPregeo.
         For n = 0 To UBound(Vettore) - 1
 
             If InStr(Vettore(n), "<EMP>") <= 0 And InStr(Vettore(n), "<FIS>") <= 0 And

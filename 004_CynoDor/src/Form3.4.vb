@@ -56,7 +56,7 @@ Partial Public Class Form1
             DaImportare = ""
             Dim campoLibretti As Object
             Dim h As Integer
-            For h = 0 To UBound(curcampo) - 1
+            For h = 0 To UBound(curcampo)
                 campoLibretti = Split(curcampo(h), ",")
                 If campoLibretti(0) = "<LIBRETTO>" Then
                     ' Mid from position 12 drops the 11 characters of "<LIBRETTO>," and keeps the
@@ -82,7 +82,7 @@ Partial Public Class Form1
         Dim tempFin As String
 
         CampoRiga = Split(TextBox1.Text, vbCrLf)
-        For i = 0 To UBound(CampoRiga) - 1
+        For i = 0 To UBound(CampoRiga)
             ' Only lines exactly 70 characters long are copied as land-register rows.
             If Len(CampoRiga(i)) = 70 Then
                 tempA = tempA & CampoRiga(i) & vbCrLf

@@ -18,7 +18,7 @@ Partial Public Class Form3
         ArchivioDitte = ""
         Dim VetViaLibr As Object = Split(Libr, vbCrLf)
         Dim VetLe As Object = Split(VetViaLibr(0), "|")
-        If UBound(VetLe) < 2 Then Exit Sub
+        If UBound(VetLe) < 4 Then Exit Sub
 
         ' Header fields 3 and 4 name the archive, e.g. header "a|b|c|P3|P4" gives DITTE-P3-P4.txt
         ' in the resources folder.
@@ -26,9 +26,10 @@ Partial Public Class Form3
             ArchivioDitte = My.Computer.FileSystem.ReadAllText(CartellaOK_GeoRISORSE & "\" & "DITTE-" & VetLe(3) & "-" & VetLe(4) & ".txt")
         End If
 
-        ' The last split element is skipped; it is empty when the text ends with vbCrLf.
-        For i = 0 To UBound(VetViaLibr) - 1
-            If InStr(VetViaLibr(i), "6|DITTA|") > 0 Then
+        ' The last split element is read too: the last row of a text that does not end with
+        ' vbCrLf. A row that the archive already holds is not added again.
+        For i = 0 To UBound(VetViaLibr)
+            If InStr(VetViaLibr(i), "6|DITTA|") > 0 And InStr(vbCrLf & ArchivioDitte, vbCrLf & VetViaLibr(i) & vbCrLf) = 0 Then
                 ArchivioDitte = ArchivioDitte & VetViaLibr(i) & vbCrLf
             End If
         Next i
@@ -50,15 +51,15 @@ Partial Public Class Form3
         ArchivioDitte = ""
         Dim VetViaLibr As Object = Split(Libr, vbCrLf)
         Dim VetLe As Object = Split(VetViaLibr(0), "|")
-        If UBound(VetLe) < 2 Then Exit Sub
+        If UBound(VetLe) < 4 Then Exit Sub
 
         If Dir$(CartellaOK_GeoRISORSE & "\" & "PARTICELLE-" & VetLe(3) & "-" & VetLe(4) & ".txt") <> "" Then
             ArchivioDitte = My.Computer.FileSystem.ReadAllText(CartellaOK_GeoRISORSE & "\" & "PARTICELLE-" & VetLe(3) & "-" & VetLe(4) & ".txt")
         End If
 
 
-        For i = 0 To UBound(VetViaLibr) - 1
-            If InStr(VetViaLibr(i), "6|PARTICELLA|") > 0 Then
+        For i = 0 To UBound(VetViaLibr)
+            If InStr(VetViaLibr(i), "6|PARTICELLA|") > 0 And InStr(vbCrLf & ArchivioDitte, vbCrLf & VetViaLibr(i) & vbCrLf) = 0 Then
                 ArchivioDitte = ArchivioDitte & VetViaLibr(i) & vbCrLf
             End If
         Next i
@@ -73,12 +74,12 @@ Partial Public Class Form3
     'estratti
     Sub CreaArchivioDaEstratti()
         ' Any error, such as an unreadable file, moves on to the next statement instead of
-        ' stopping the import.
+        ' stopping the import; an archive that cannot be read is left as it is.
         On Error Resume Next
         Dim Libr As String
         Dim i As Long
         FolderBrowserDialog1.Description = "Seleziona la cartella con Estratti.EMP"
-        FolderBrowserDialog1.ShowDialog()
+        If FolderBrowserDialog1.ShowDialog() <> DialogResult.OK Then Exit Sub
 
         Dim Nomefile As String = FolderBrowserDialog1.SelectedPath
 
@@ -86,8 +87,8 @@ Partial Public Class Form3
         ListBox1.Items.Clear()
         Dim b As Long
         For Each f In My.Computer.FileSystem.GetFiles(Nomefile)
-            ' Matches ".EMP" anywhere in the full path, ignoring case.
-            If InStr(UCase(f), ".EMP") <> 0 Then
+            ' Matches the extension ".EMP", ignoring case.
+            If UCase(System.IO.Path.GetExtension(f)) = ".EMP" Then
                 ListBox1.Items.Add(f)
             End If
         Next
@@ -97,23 +98,25 @@ Partial Public Class Form3
 
             ArchivioDitte = ""
             Dim VetViaLibr As Object = Split(Libr, vbCrLf)
-            ' Adding "|||" guarantees fields up to index 3 even for a header with no separators.
-            Dim VetLe As Object = Split(VetViaLibr(0) & "|||", "|")
+            ' Adding "||||" guarantees fields up to index 4 even for a header with no separators.
+            Dim VetLe As Object = Split(VetViaLibr(0) & "||||", "|")
             ' Extracts whose header contains AUTOALLESTITO are not archived.
             If InStr(VetViaLibr(0), "AUTOALLESTITO") > 0 Then
             Else
                 ' The archive is reloaded for each file, so files sharing fields 3 and 4 add to
                 ' the same archive.
                 If Dir$(CartellaOK_GeoRISORSE & "\" & "DITTE-" & VetLe(3) & "-" & VetLe(4) & ".txt") <> "" Then
+                    Err.Clear()
                     ArchivioDitte = My.Computer.FileSystem.ReadAllText(CartellaOK_GeoRISORSE & "\" & "DITTE-" & VetLe(3) & "-" & VetLe(4) & ".txt")
+                    If Err.Number <> 0 Then Continue For
                 End If
 
 
                 For i = 0 To UBound(VetViaLibr) - 1
                     If InStr(VetViaLibr(i), "6|DITTA|") > 0 Then
-                        ' Substring test on the whole archive: a line already contained in it,
-                        ' even inside a longer line, is not added again.
-                        If InStr(ArchivioDitte, VetViaLibr(i)) > 0 Then
+                        ' A line that the archive already holds as a whole line is not added
+                        ' again.
+                        If InStr(vbCrLf & ArchivioDitte, vbCrLf & VetViaLibr(i) & vbCrLf) > 0 Then
                         Else
                             ArchivioDitte = ArchivioDitte & VetViaLibr(i) & vbCrLf
                         End If
@@ -130,18 +133,20 @@ Partial Public Class Form3
 
             ArchivioDitte = ""
             Dim VetViaLibr As Object = Split(Libr, vbCrLf)
-            Dim VetLe As Object = Split(VetViaLibr(0) & "|||", "|")
+            Dim VetLe As Object = Split(VetViaLibr(0) & "||||", "|")
             If InStr(VetViaLibr(0), "AUTOALLESTITO") > 0 Then
             Else
 
                 If Dir$(CartellaOK_GeoRISORSE & "\" & "PARTICELLE-" & VetLe(3) & "-" & VetLe(4) & ".txt") <> "" Then
+                    Err.Clear()
                     ArchivioDitte = My.Computer.FileSystem.ReadAllText(CartellaOK_GeoRISORSE & "\" & "PARTICELLE-" & VetLe(3) & "-" & VetLe(4) & ".txt")
+                    If Err.Number <> 0 Then Continue For
                 End If
 
 
                 For i = 0 To UBound(VetViaLibr) - 1
                     If InStr(VetViaLibr(i), "6|PARTICELLA|") > 0 Then
-                        If InStr(ArchivioDitte, VetViaLibr(i)) > 0 Then
+                        If InStr(vbCrLf & ArchivioDitte, vbCrLf & VetViaLibr(i) & vbCrLf) > 0 Then
                         Else
                             ArchivioDitte = ArchivioDitte & VetViaLibr(i) & vbCrLf
                         End If

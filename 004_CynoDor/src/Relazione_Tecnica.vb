@@ -32,7 +32,7 @@ Public Class Relazione_Tecnica
             If Trim(Riga) <> "" Then Relazione &= "6|" & Riga & "|" & vbCrLf
         Next
         If Relazione <> "" Then Relazione = Intestazione & vbCrLf & Relazione
-        My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", Relazione, False, System.Text.Encoding.ASCII)
+        My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Relazione_Tecnica.txt", Relazione, False, System.Text.Encoding.UTF8)
         Close()
     End Sub
 
