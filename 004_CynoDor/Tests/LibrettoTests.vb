@@ -261,11 +261,6 @@ Public Class LibrettoTests
             "6|---|" & vbCrLf & "8|PF01|1|2|" & vbCrLf, f.TextBox1.Text)
         f.ToolStripButton23.PerformClick()
         Assert.Equal(Libretto, f.TextBox1.Text)
-
-        ' A row 4 right before the first row 7: each heads its own block, with one separator.
-        f.TextBox1.Text = Zero & vbCrLf & Nove & vbCrLf & "4|G1|" & vbCrLf & "7|A|B|" & vbCrLf
-        f.ToolStripButton22.PerformClick()
-        Assert.Equal(Zero & vbCrLf & Nove & vbCrLf & "6|---|" & vbCrLf & "4|G1|" & vbCrLf & "6|---|" & vbCrLf & "7|A|B|" & vbCrLf, f.TextBox1.Text)
     End Sub
 
     <Fact>

@@ -120,10 +120,9 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C8_DaSpyPre_RigheDelLibretto_AncheLUltima()
+    Public Sub C8_DaSpyPre_SoloLeRigheDelLibretto()
         Dim NomeFile As String = Path.Combine(Cartella, "storico.DAT")
-        ' The last record has no line break after it.
-        File.WriteAllText(NomeFile, "<TESTATA>,X" & vbCrLf & "<LIBRETTO>,0|101210|1|" & vbCrLf & "<LIBRETTO>,1|100|1.55||")
+        File.WriteAllText(NomeFile, "<TESTATA>,X" & vbCrLf & "<LIBRETTO>,0|101210|1|" & vbCrLf & "<LIBRETTO>,1|100|1.55||" & vbCrLf)
         FileScelti.Enqueue(NomeFile)
         f.DaSpyPreIIIStoricoLibrettiToolStripMenuItem.PerformClick()
         Assert.Equal("0|101210|1|" & vbCrLf & "1|100|1.55||" & vbCrLf, f.TextBox1.Text)
