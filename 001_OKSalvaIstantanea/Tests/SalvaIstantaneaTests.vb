@@ -5,7 +5,7 @@ Imports Xunit
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Jobs S1-S7 through OK_SalvaIstantanea's own windows: Form1's entries, GestioneBackup and
+''' OK_SalvaIstantanea's own windows at work: Form1's entries, GestioneBackup and
 ''' FormRTF as the program joins them, on pictures made here.
 ''' </summary>
 Public Class SalvaIstantaneaTests
@@ -38,7 +38,7 @@ Public Class SalvaIstantaneaTests
     End Function
 
     <Fact>
-    Public Sub S1_Configurazione_ScrittaAllaChiusura_RilettaAllAvvio()
+    Public Sub Configurazione_ScrittaAllaChiusura_RilettaAllAvvio()
         Dim f = Principale()
         f.ToolStripLabel1.Text = "10" : f.ToolStripLabel3.Text = "20" : f.ToolStripLabel4.Text = "30"
         f.ToolStripDropDownButton1.Text = "40" : f.VisualizzaToolStripMenuItem.Text = "0.5"
@@ -60,7 +60,7 @@ Public Class SalvaIstantaneaTests
     End Sub
 
     <Fact>
-    Public Sub S2_ScattaUnaFoto_LaConservaInArchivio()
+    Public Sub ScattaUnaFoto_LaConservaInArchivio()
         Dim Prima As Integer = Directory.GetFiles(Archivio).Length
         Clipboard.Clear()
         Principale().ScattaUnaFotoToolStripMenuItem.PerformClick()
@@ -69,7 +69,7 @@ Public Class SalvaIstantaneaTests
     End Sub
 
     <Fact>
-    Public Sub S3_Ridimensiona_1001x601_A_800x480()
+    Public Sub Ridimensiona_1001x601_A_800x480()
         Dim f = Principale()
         Module1.Immagine = Foto(1001, 601)
         f.VisualizzaToolStripMenuItem.Text = "0.8"
@@ -89,7 +89,7 @@ Public Class SalvaIstantaneaTests
     End Sub
 
     <Fact>
-    Public Sub S4_EliminaCornice_TieneLInternoDeiMargini()
+    Public Sub EliminaCornice_TieneLInternoDeiMargini()
         Dim f = Principale()
         Module1.Immagine = Foto(800, 600)
         f.ToolStripLabel1.Text = "10" : f.ToolStripLabel3.Text = "20" : f.ToolStripLabel4.Text = "30" : f.ToolStripDropDownButton1.Text = "40"
@@ -107,7 +107,7 @@ Public Class SalvaIstantaneaTests
     End Sub
 
     <Fact>
-    Public Sub S5_SalvaImmagine_NomeUnicoNelFormatoScelto()
+    Public Sub SalvaImmagine_NomeUnicoNelFormatoScelto()
         Dim f = Principale()
         Module1.Immagine = Foto(40, 30)
         Dim Prima As String() = Directory.GetFiles(Archivio)
@@ -123,7 +123,7 @@ Public Class SalvaIstantaneaTests
     End Sub
 
     <Fact>
-    Public Sub S6_GestioneBackup_ElencaMostraECopia()
+    Public Sub GestioneBackup_ElencaMostraECopia()
         Foto(64, 48).Save(Path.Combine(Archivio, "s6.png"), ImageFormat.Png)
         Dim f = Principale()
         f.GestioneBackupToolStripMenuItem.PerformClick()
@@ -149,7 +149,7 @@ Public Class SalvaIstantaneaTests
     End Function
 
     <Fact>
-    Public Sub S7_FormRTF_SalvaNuovoApri()
+    Public Sub FormRTF_SalvaNuovoApri()
         Dim r = Editor("Relazione")
         Dim NomeFile As String = Path.Combine(Cartella, "s7.rtf")
         File.Delete(NomeFile)

@@ -156,17 +156,17 @@ Public Class FormRTF
             End If
 
             ' Percorso completo del file RTF in TEMP
-            Dim pdfPath As String = Path.Combine(tempFolderPath, "pippo.rtf")
+            Dim rtfPath As String = Path.Combine(tempFolderPath, "pippo.rtf")
 
             ' Salva il contenuto della RichTextBox in formato RTF
-            RichTextBox1.SaveFile(pdfPath, RichTextBoxStreamType.RichText)
+            RichTextBox1.SaveFile(rtfPath, RichTextBoxStreamType.RichText)
 
             ' Nome della "stampante" virtuale PDF installata sul sistema
             Dim pdfPrinterName As String = "Microsoft Print to PDF"
 
             ' Avvia un processo per inviare il file RTF alla stampante PDF
             Dim startInfo As New ProcessStartInfo()
-            startInfo.FileName = pdfPath
+            startInfo.FileName = rtfPath
             startInfo.Verb = "PrintTo"
             ' The printer name is quoted because it contains spaces. The PrintTo verb hands it to
             ' whatever program is registered for .rtf files. If that program offers no such verb,
@@ -183,7 +183,7 @@ Public Class FormRTF
             End Using
 
             ' Mostra il messaggio di completamento con il percorso del file RTF salvato
-            MessageBox.Show($"File salvato con successo in:{Environment.NewLine}{pdfPath}{Environment.NewLine}{Environment.NewLine}Inviato alla stampante PDF di Windows.", "Operazione completata", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show($"File salvato con successo in:{Environment.NewLine}{rtfPath}{Environment.NewLine}{Environment.NewLine}Inviato alla stampante PDF di Windows.", "Operazione completata", MessageBoxButtons.OK, MessageBoxIcon.Information)
 
         Catch ex As Exception
             ' Gestisce eventuali errori e mostra un messaggio appropriato

@@ -74,41 +74,29 @@ Module Module1
     ''' size, and puts the result on the clipboard and, as Mono's clipboard gives no picture back, in
     ''' Immagine.
     ''' </summary>
-    Public Function EliminaCornice() As Boolean
+    Public Sub EliminaCornice()
         Dim im As New Bitmap(Pregeo.DecoMappa.Immagine)
 
         Dim wid As Integer
         Dim hgt As Integer
-        Dim wid1 As Integer
-        Dim hgt1 As Integer
-        Dim CornicieX1 As Integer
-        Dim CornicieY1 As Integer
-        Dim CornicieX2 As Integer
-        Dim CornicieY2 As Integer
 
         wid = im.Width
         hgt = im.Height
-        wid1 = wid
-        hgt1 = hgt
-        CornicieX1 = CorniceX1
-        CornicieY1 = CorniceY1
-        CornicieX2 = CorniceX2
-        CornicieY2 = CorniceY2
 
 
         'Crop the center.
-        Dim bm_out As New Bitmap(wid1, hgt1)
+        Dim bm_out As New Bitmap(wid, hgt)
         Dim gr_out As Graphics = Graphics.FromImage(bm_out)
         gr_out.InterpolationMode = Drawing2D.InterpolationMode.Low
         ' Source and target rectangles match, so nothing is scaled: 800 x 600 with margins 10, 20,
         ' 30, 40 copies a 760 x 540 block from (10, 20).
         gr_out.DrawImage(im,
-            New Rectangle(CornicieX1, CornicieY1,
-                wid1 - (CornicieX1 + CornicieX2),
-                hgt1 - (CornicieY1 + CornicieY2)),
-            New Rectangle(CornicieX1, CornicieY1,
-                im.Width - (CornicieX1 + CornicieX2),
-                im.Height - (CornicieY1 + CornicieY2)),
+            New Rectangle(CorniceX1, CorniceY1,
+                wid - (CorniceX1 + CorniceX2),
+                hgt - (CorniceY1 + CorniceY2)),
+            New Rectangle(CorniceX1, CorniceY1,
+                im.Width - (CorniceX1 + CorniceX2),
+                im.Height - (CorniceY1 + CorniceY2)),
             GraphicsUnit.Pixel)
         Clipboard.SetImage(bm_out)
         Pregeo.DecoMappa.Immagine = New Bitmap(bm_out)
@@ -118,7 +106,7 @@ Module Module1
 
         im.Dispose()
         bm_out.Dispose()
-    End Function
+    End Sub
     ''' <summary>
     ''' Six lines are written in a fixed order, and CaricaConfigurazione reads them in the same
     ''' order, so both must change together.
@@ -172,16 +160,13 @@ Module Module1
     ''' Builds a digit string from the current time down to milliseconds, so two calls in the same
     ''' millisecond give the same name.
     ''' </summary>
-    Public Sub NumeroUnico(ByRef Tempp As String)
-        Dim Tmpp As String
+    Public Sub NumeroUnico(ByRef Nome As String)
+        Nome = DateTime.Now.ToString("yyyy/MM/dd HH:mm:ss.fff tt")
 
-        Tmpp = DateTime.Now.ToString("yyyy/MM/dd HH:mm:ss.fff tt")
-
-        Tmpp = Replace(Tmpp, "/", "")
-        Tmpp = Replace(Tmpp, ":", "")
-        Tmpp = Replace(Tmpp, " ", "")
-        Tmpp = Replace(Tmpp, ".", "")
-        Tempp = Tmpp
+        Nome = Replace(Nome, "/", "")
+        Nome = Replace(Nome, ":", "")
+        Nome = Replace(Nome, " ", "")
+        Nome = Replace(Nome, ".", "")
     End Sub
 
 
