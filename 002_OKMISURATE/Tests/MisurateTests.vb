@@ -5,7 +5,7 @@ Imports Xunit
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Jobs M1-M9 through OK_Misurate's own windows: Form1 reads the file, Form2's buttons work on
+''' OK_Misurate's own windows at work: Form1 reads the file, Form2's buttons work on
 ''' Form1.Lista1 as the program joins them.
 ''' </summary>
 Public Class MisurateTests
@@ -46,20 +46,20 @@ Public Class MisurateTests
     End Function
 
     <Fact>
-    Public Sub M1_LeggeOgniRecordNonVuoto()
+    Public Sub LeggeOgniRecordNonVuoto()
         Statistiche(Dodici)
         Assert.Equal(Dodici, Global.OK_MISURATE.My.MyProject.Forms.Form1.Lista1.ToArray())
     End Sub
 
     <Fact>
-    Public Sub M2_SqmAssente_ElencaSoloIRecordConMenoNovemila()
+    Public Sub SqmAssente_ElencaSoloIRecordConMenoNovemila()
         Dim f = Statistiche(Dodici)
         f.ToolStripButton2.PerformClick()
         Assert.Equal({"SQM Assente -9999.000" & vbCrLf, "----", Dodici(1), Dodici(7)}, Elenco(f))
     End Sub
 
     <Fact>
-    Public Sub M3_DistanzaMinMax_PartendoDalRecordTre()
+    Public Sub DistanzaMinMax_PartendoDalRecordTre()
         Dim f = Statistiche(Dodici)
         f.ToolStripButton1.PerformClick()
         ' Each heading and its record are two items: a ListBox draws only an item's first line.
@@ -69,7 +69,7 @@ Public Class MisurateTests
     End Sub
 
     <Fact>
-    Public Sub M3_RecordTreSeminaMassimoEMinimi_ColSuoRecord()
+    Public Sub RecordTreSeminaMassimoEMinimi_ColSuoRecord()
         ' Record 3 seeds the maximum and both minima together with its record, so it wins each
         ' of them when no other record has a distance above 0.
         Dim righe = Dodici.Select(Function(r, i) If(i = 3, r, Record("01", "02", "-9999.000"))).ToArray()
@@ -89,7 +89,7 @@ Public Class MisurateTests
     End Sub
 
     <Fact>
-    Public Sub M3_MenoDiDieciRecord_NonCambiaLElenco()
+    Public Sub MenoDiDieciRecord_NonCambiaLElenco()
         Dim f = Statistiche(Dodici.Take(9).ToArray())
         f.ListBox1.Items.Clear()
         f.ListBox1.Items.Add("prima")
@@ -98,14 +98,14 @@ Public Class MisurateTests
     End Sub
 
     <Fact>
-    Public Sub M4_DistanzeSottoDieci_ComprendonoLeSqmAssenti()
+    Public Sub DistanzeSottoDieci_ComprendonoLeSqmAssenti()
         Dim f = Statistiche(Dodici)
         f.ToolStripButton4.PerformClick()
         Assert.Equal({"Distanza < 10", Dodici(1), Dodici(4), Dodici(7), Dodici(9)}, Elenco(f))
     End Sub
 
     <Fact>
-    Public Sub M5_DistanzeSottoCento()
+    Public Sub DistanzeSottoCento()
         Dim f = Statistiche(Dodici)
         f.ToolStripButton5.PerformClick()
         Assert.Equal(11, f.ListBox1.Items.Count)
@@ -114,7 +114,7 @@ Public Class MisurateTests
     End Sub
 
     <Fact>
-    Public Sub M6_MaxNumPF_LeggeLeDueColonne()
+    Public Sub MaxNumPF_LeggeLeDueColonne()
         ' The highest point number, 31, stands in the second column of record 6.
         Dim f = Statistiche(Dodici)
         f.ToolStripButton6.PerformClick()
@@ -122,7 +122,7 @@ Public Class MisurateTests
     End Sub
 
     <Fact>
-    Public Sub M7_ScriveOkInfoELoPassaANotepad()
+    Public Sub ScriveOkInfoELoPassaANotepad()
         Dim f = Statistiche(Dodici)
         For Each Log As String In Directory.GetFiles(Cartella, "ospiti.log", SearchOption.AllDirectories)
             File.Delete(Log)
@@ -136,14 +136,14 @@ Public Class MisurateTests
     End Sub
 
     <Fact>
-    Public Sub M8_Chiudi_EliminaLaFinestra()
+    Public Sub Chiudi_EliminaLaFinestra()
         Dim f = Statistiche(Dodici)
         f.ToolStripButton3.PerformClick()
         Assert.True(f.IsDisposed)
     End Sub
 
     <Fact>
-    Public Sub M9_Foto_ConservaLImmagineESullaClipboard()
+    Public Sub Foto_ConservaLImmagineESullaClipboard()
         Dim Archivio As String = Path.Combine(Cartella, "archivi", "salvaistantanea")
         Dim Prima As Integer = Directory.GetFiles(Archivio).Length
         Clipboard.Clear()

@@ -1,6 +1,6 @@
 Public Class Form2
  
-    Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form2_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
     End Sub
 
@@ -24,7 +24,7 @@ Public Class Form2
     Private Sub ToolStripButton2_Click(sender As Object, e As EventArgs) Handles ToolStripButton2.Click
 
         ListBox1.Items.Clear()
-        ListBox1.Items.Add("SQM Assente -9999.000" + Chr(13) + Chr(10))
+        ListBox1.Items.Add("SQM Assente -9999.000" + vbCrLf)
         ListBox1.Items.Add("----")
         Dim i As Int64
         Dim elenco As Object
@@ -33,7 +33,7 @@ Public Class Form2
 
         For i = 0 To Form1.Lista1.Count - 1
             If InStr(Form1.Lista1(i), "-9999.000") > 0 Then
-                risultato = risultato + Form1.Lista1(i) + Chr(13) + Chr(10)
+                risultato = risultato + Form1.Lista1(i) + vbCrLf
             End If
         Next
         ' Every match ends with CrLf, so Split leaves an empty last element. The loop below stops
@@ -51,9 +51,9 @@ Public Class Form2
         If Form1.Lista1.Count < 10 Then Exit Sub
         Dim maxrec As Int64
         Dim Distanza As String
-        Dim DArmonica As Double
+        Dim DRecordTre As Double
         Dim DMaggiore10, DmaggiorediZero, distanzamax As Double
-        Dim DArmonicaRec As String
+        Dim DistanzaMaxRec As String
         Dim DMaggiore10Rec As String
         Dim DMaggiorediZeroRec As String
 
@@ -61,23 +61,23 @@ Public Class Form2
         ' Record 3 seeds every running min and max, so the list needs at least four records. The
         ' guard above exits silently below ten and leaves the list as it was.
         DMaggiore10Rec = Form1.Lista1(3)
-        DArmonicaRec = Form1.Lista1(3)
+        DistanzaMaxRec = Form1.Lista1(3)
         DMaggiorediZeroRec = Form1.Lista1(3)
 
         Distanza = Form1.Lista1(3)
         ' Distance is the 14 characters from column 33. Val reads only the leading number, so a
         ' blank or non-numeric field counts as 0.
-        DArmonica = Val(Trim(Mid(Distanza, 33, 14)))
-        distanzamax = DArmonica
-        DMaggiore10 = DArmonica
-        DmaggiorediZero = DArmonica
+        DRecordTre = Val(Trim(Mid(Distanza, 33, 14)))
+        distanzamax = DRecordTre
+        DMaggiore10 = DRecordTre
+        DmaggiorediZero = DRecordTre
         ListBox1.Items.Clear()
 
         For maxrec = 0 To Form1.Lista1.Count - 1
             Distanza = Trim(Mid(Form1.Lista1(maxrec), 33, 14))
             If Val(Distanza) > distanzamax Then
                 distanzamax = Val(Distanza)
-                DArmonicaRec = Form1.Lista1(maxrec)
+                DistanzaMaxRec = Form1.Lista1(maxrec)
             End If
             ' A seed that is not itself above 10 (or 0) gives way to the first distance that is.
             If Val(Distanza) > 10 And (Val(Distanza) < DMaggiore10 Or DMaggiore10 <= 10) Then
@@ -90,7 +90,7 @@ Public Class Form2
             End If
         Next
         ListBox1.Items.Add("Distanza Massima     ")
-        ListBox1.Items.Add(DArmonicaRec)
+        ListBox1.Items.Add(DistanzaMaxRec)
         ListBox1.Items.Add("Distanza Minima > 10 ")
         ListBox1.Items.Add(DMaggiore10Rec)
         ListBox1.Items.Add("Distanza Minima > 0  ")
@@ -129,8 +129,8 @@ Public Class Form2
 
     Private Sub ToolStripButton6_Click(sender As Object, e As EventArgs) Handles ToolStripButton6.Click
         Dim i As Integer
-        Dim Distanza As String
-        Dim MāxNumPF As Integer
+        Dim NumeroPF As String
+        Dim MaxNumPF As Integer
         Dim maxNumPFrec As Long
 
         ListBox1.Items.Clear()
@@ -139,14 +139,14 @@ Public Class Form2
             ' The point number is read from two 2-character fields, columns 3–4 and 20–21. The
             ' larger of the two over all records wins. Because of the strict >, a tie keeps the
             ' first record. If no field is above 0, record 0 is shown.
-            Distanza = Mid(Form1.Lista1(i), 3, 2)
-            If Val(Distanza) > MāxNumPF Then
-                MāxNumPF = Val(Distanza)
+            NumeroPF = Mid(Form1.Lista1(i), 3, 2)
+            If Val(NumeroPF) > MaxNumPF Then
+                MaxNumPF = Val(NumeroPF)
                 maxNumPFrec = i
             End If
-            Distanza = Mid(Form1.Lista1(i), 20, 2)
-            If Val(Distanza) > MāxNumPF Then
-                MāxNumPF = Val(Distanza)
+            NumeroPF = Mid(Form1.Lista1(i), 20, 2)
+            If Val(NumeroPF) > MaxNumPF Then
+                MaxNumPF = Val(NumeroPF)
                 maxNumPFrec = i
             End If
         Next
