@@ -14,7 +14,7 @@ using Xunit;
 [assembly: CollectionBehavior(DisableTestParallelization = true)]
 
 /// <summary>
-/// Jobs G1-G6 through OK_GeoMappa's own Form1. The looks restart the program and P7m Totus ends
+/// OK_GeoMappa's own Form1 at work. The looks restart the program and P7m Totus ends
 /// it, so those jobs run the program itself (bin/OK_GeoMappa.EXE) as a child on the tests'
 /// display and click it with xdotool; the others run in the tests' process. The settings that
 /// the tests change are given back afterwards.
@@ -62,7 +62,7 @@ public class GeoMappaTests : IDisposable
     }
 
     [Theory, InlineData("1"), InlineData("0")]
-    public void G1_LAspettoSalvato_DisegnaLeDidascalieInDueRighe(string Interfaccia)
+    public void LAspettoSalvato_DisegnaLeDidascalieInDueRighe(string Interfaccia)
     {
         Interaction.SaveSetting("OK_GeoMappa", "Finestra", "Interfaccia", Interfaccia);
         var f = new Form1();
@@ -87,21 +87,21 @@ public class GeoMappaTests : IDisposable
     }
 
     [Fact]
-    public void G2_Professional_SalvaERiparte()
+    public void Professional_SalvaERiparte()
     {
         Riparte("1", "0", f => f.ToolStripButton3);
         Riparte("1", "0", f => f.ConfiguraToolStripMenuItem, f => f.InterfacciaToolStripMenuItem, f => f.ProfessionalToolStripMenuItem);
     }
 
     [Fact]
-    public void G3_Divertente_SalvaERiparte()
+    public void Divertente_SalvaERiparte()
     {
         Riparte("0", "1", f => f.ToolStripButton5);
         Riparte("0", "1", f => f.ConfiguraToolStripMenuItem, f => f.InterfacciaToolStripMenuItem, f => f.DivertenteToolStripMenuItem);
     }
 
     [Fact]
-    public void G4_ColoreFondo_ColoraLaFinestraEloSalvaPerNome()
+    public void ColoreFondo_ColoraLaFinestraEloSalvaPerNome()
     {
         Interaction.SaveSetting("OK_GeoMappa", "Configura", "Colore", "Beige");
         Form1 f = MyProject.Forms.Form1;
@@ -137,7 +137,7 @@ public class GeoMappaTests : IDisposable
     }
 
     [Fact]
-    public void G5_P7mTotus_AvviaOKGeoArchivioEFinisce()
+    public void P7mTotus_AvviaOKGeoArchivioEFinisce()
     {
         Cancella("ospiti.log");
         Process p = Clicca(f => f.P7mTotusToolStripMenuItem);
@@ -147,7 +147,7 @@ public class GeoMappaTests : IDisposable
     }
 
     [Fact]
-    public void G6_Donazioni_PassaLIndirizzoAlBrowser()
+    public void Donazioni_PassaLIndirizzoAlBrowser()
     {
         Cancella("ospiti.log");
         MyProject.Forms.Form1.ToolStripButton1.PerformClick();

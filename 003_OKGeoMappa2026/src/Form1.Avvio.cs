@@ -17,7 +17,7 @@ namespace OK_GeoMappa2026
         // Each button's caption "title\r\nsubtitle", by button number.
         internal string[] Bottoni = new string[16];
         // Left edge of the captions drawn in the playful look.
-        internal int Ichese = 8;
+        internal int MargineDidascalie = 8;
         internal Font fontTitolo;
         internal Font fontSotto;
 

@@ -1,12 +1,10 @@
 using System;
 using System.Diagnostics;
 using System.Drawing;
-using System.Runtime.CompilerServices;
 using System.Windows.Forms;
 using Microsoft.VisualBasic;
 using Microsoft.VisualBasic.CompilerServices;
 using OK_GeoMappa2026.My;
-using OK_GeoMappa2026.My.Resources;
 
 namespace OK_GeoMappa2026
 {
@@ -33,11 +31,11 @@ namespace OK_GeoMappa2026
         /// <summary>
         /// Playful look only (Interfaccia &gt; 0). The stored caption in Bottoni is split on CRLF:
         /// the first part is drawn as a bold title at y = 5, the second as a subtitle at y = 25,
-        /// both at x = Ichese.
+        /// both at x = MargineDidascalie.
         /// </summary>
         private void Button2_Paint(object sender, PaintEventArgs e)
         {
-            if ((Interfaccia > 0))
+            if (Interfaccia > 0)
             {
                 // The native caption is cleared so it doesn't draw under the custom text. Setting
                 // Text can trigger another repaint, which clears it again and redraws the same
@@ -45,12 +43,10 @@ namespace OK_GeoMappa2026
                 Button2.Text = "";
                 // Bottoni is indexed by button number, so Button2 reads slot 2. A caption with no
                 // CRLF gives a one-element array, and the index-1 lookup below then fails.
-                object arst = Strings.Split(Conversions.ToString(Bottoni.GetValue(2)), "\r\n", -1, CompareMethod.Binary);
+                string[] righe = Strings.Split(Bottoni[2], "\r\n");
                 Graphics g = e.Graphics;
-                // The split result is held as object, so the elements are fetched by late-bound
-                // indexing and converted back to string.
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 0 }, null)), fontTitolo, Brushes.Black, Ichese, 5);
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 1 }, null)), fontSotto, Brushes.Black, Ichese, 25);
+                g.DrawString(righe[0], fontTitolo, Brushes.Black, MargineDidascalie, 5);
+                g.DrawString(righe[1], fontSotto, Brushes.Black, MargineDidascalie, 25);
             }
         }
 
@@ -62,10 +58,10 @@ namespace OK_GeoMappa2026
             if (Interfaccia > 0)
             {
                 Button13.Text = "";
-                object arst = Strings.Split(Conversions.ToString(Bottoni.GetValue(13)), "\r\n", -1, CompareMethod.Binary);
+                string[] righe = Strings.Split(Bottoni[13], "\r\n");
                 Graphics g = e.Graphics;
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 0 }, null)), fontTitolo, Brushes.Black, Ichese, 5);
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 1 }, null)), fontSotto, Brushes.Black, Ichese, 25);
+                g.DrawString(righe[0], fontTitolo, Brushes.Black, MargineDidascalie, 5);
+                g.DrawString(righe[1], fontSotto, Brushes.Black, MargineDidascalie, 25);
             }
         }
 
@@ -74,13 +70,13 @@ namespace OK_GeoMappa2026
         /// </summary>
         private void Button14_Paint(object sender, PaintEventArgs e)
         {
-            if ((Interfaccia > 0))
+            if (Interfaccia > 0)
             {
                 Button14.Text = "";
-                object arst = Strings.Split(Conversions.ToString(Bottoni.GetValue(14)), "\r\n", -1, CompareMethod.Binary);
+                string[] righe = Strings.Split(Bottoni[14], "\r\n");
                 Graphics g = e.Graphics;
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 0 }, null)), fontTitolo, Brushes.Black, Ichese, 5);
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 1 }, null)), fontSotto, Brushes.Black, Ichese, 25);
+                g.DrawString(righe[0], fontTitolo, Brushes.Black, MargineDidascalie, 5);
+                g.DrawString(righe[1], fontSotto, Brushes.Black, MargineDidascalie, 25);
             }
         }
 
@@ -89,13 +85,13 @@ namespace OK_GeoMappa2026
         /// </summary>
         private void Button15_Paint(object sender, PaintEventArgs e)
         {
-            if ((Interfaccia > 0))
+            if (Interfaccia > 0)
             {
                 Button15.Text = "";
-                object arst = Strings.Split(Conversions.ToString(Bottoni.GetValue(15)), "\r\n", -1, CompareMethod.Binary);
+                string[] righe = Strings.Split(Bottoni[15], "\r\n");
                 Graphics g = e.Graphics;
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 0 }, null)), fontTitolo, Brushes.Black, Ichese, 5);
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 1 }, null)), fontSotto, Brushes.Black, Ichese, 25);
+                g.DrawString(righe[0], fontTitolo, Brushes.Black, MargineDidascalie, 5);
+                g.DrawString(righe[1], fontSotto, Brushes.Black, MargineDidascalie, 25);
             }
         }
 
@@ -104,13 +100,13 @@ namespace OK_GeoMappa2026
         /// </summary>
         private void Button7_Paint(object sender, PaintEventArgs e)
         {
-            if ((Interfaccia > 0))
+            if (Interfaccia > 0)
             {
                 Button7.Text = "";
-                object arst = Strings.Split(Conversions.ToString(Bottoni.GetValue(7)), "\r\n", -1, CompareMethod.Binary);
+                string[] righe = Strings.Split(Bottoni[7], "\r\n");
                 Graphics g = e.Graphics;
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 0 }, null)), fontTitolo, Brushes.Black, Ichese, 5);
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 1 }, null)), fontSotto, Brushes.Black, Ichese, 25);
+                g.DrawString(righe[0], fontTitolo, Brushes.Black, MargineDidascalie, 5);
+                g.DrawString(righe[1], fontSotto, Brushes.Black, MargineDidascalie, 25);
             }
         }
 
@@ -119,22 +115,22 @@ namespace OK_GeoMappa2026
         /// </summary>
         private void Button9_Paint(object sender, PaintEventArgs e)
         {
-            if ((Interfaccia > 0))
+            if (Interfaccia > 0)
             {
                 Button9.Text = "";
-                object arst = Strings.Split(Conversions.ToString(Bottoni.GetValue(9)), "\r\n", -1, CompareMethod.Binary);
+                string[] righe = Strings.Split(Bottoni[9], "\r\n");
                 Graphics g = e.Graphics;
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 0 }, null)), fontTitolo, Brushes.Black, Ichese, 5);
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 1 }, null)), fontSotto, Brushes.Black, Ichese, 25);
+                g.DrawString(righe[0], fontTitolo, Brushes.Black, MargineDidascalie, 5);
+                g.DrawString(righe[1], fontSotto, Brushes.Black, MargineDidascalie, 25);
             }
         }
 
-        [MethodImpl(MethodImplOptions.NoInlining | MethodImplOptions.NoOptimization)]
         private void P7mTotusToolStripMenuItem_Click_1(object sender, EventArgs e)
         {
             // The archive tool is started from the application folder with the "P7M" argument,
             // then this application ends at once.
-            Process.Start(Application.StartupPath + @"\OK_GeoArchivio.EXE", "P7M"); ProjectData.EndApp();
+            Process.Start(Application.StartupPath + @"\OK_GeoArchivio.EXE", "P7M");
+            ProjectData.EndApp();
         }
 
         private void ToolStripButton1_Click_1(object sender, EventArgs e)
@@ -149,41 +145,45 @@ namespace OK_GeoMappa2026
 
         private void ProfessionalToolStripMenuItem_Click(object sender, EventArgs e)
         {
-            // This local shadows the Interfaccia field, so only the stored setting changes. The
-            // new look is applied after the restart, when the setting is read again.
-            int Interfaccia = 0; Interaction.SaveSetting("OK_GeoMappa", "Finestra", "Interfaccia", Interfaccia.ToString()); Application.Restart() ;
+            // Only the stored setting changes: the new look is applied after the restart, when the
+            // setting is read again.
+            Interaction.SaveSetting("OK_GeoMappa", "Finestra", "Interfaccia", "0");
+            Application.Restart();
         }
 
         private void DivertenteToolStripMenuItem_Click(object sender, EventArgs e)
         {
             // Stores 1, the playful look; the field is untouched until the restart.
-            int Interfaccia = 1; Interaction.SaveSetting("OK_GeoMappa", "Finestra", "Interfaccia", Interfaccia.ToString()); Application.Restart();
+            Interaction.SaveSetting("OK_GeoMappa", "Finestra", "Interfaccia", "1");
+            Application.Restart();
         }
         /// <summary>
         /// Same drawing as Button2_Paint, reading slot 12 of Bottoni.
         /// </summary>
-        private void Button12_Paint(object sender, System.Windows.Forms.PaintEventArgs e)
+        private void Button12_Paint(object sender, PaintEventArgs e)
         {
-            if ((Interfaccia > 0))
+            if (Interfaccia > 0)
             {
                 Button12.Text = "";
-                object arst = Strings.Split(Conversions.ToString(Bottoni.GetValue(12)), "\r\n", -1, CompareMethod.Binary);
+                string[] righe = Strings.Split(Bottoni[12], "\r\n");
                 Graphics g = e.Graphics;
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 0 }, null)), fontTitolo, Brushes.Black, Ichese, 5);
-                g.DrawString(Conversions.ToString(NewLateBinding.LateIndexGet(arst, new object[] { 1 }, null)), fontSotto, Brushes.Black, Ichese, 25);
+                g.DrawString(righe[0], fontTitolo, Brushes.Black, MargineDidascalie, 5);
+                g.DrawString(righe[1], fontSotto, Brushes.Black, MargineDidascalie, 25);
             }
         }
 
         private void ToolStripButton3_Click(object sender, EventArgs e)
         {
             // Toolbar twin of the business-look menu item: stores 0 and restarts.
-            int Interfaccia = 0; Interaction.SaveSetting("OK_GeoMappa", "Finestra", "Interfaccia", Interfaccia.ToString()); Application.Restart();
+            Interaction.SaveSetting("OK_GeoMappa", "Finestra", "Interfaccia", "0");
+            Application.Restart();
         }
 
         private void ToolStripButton5_Click(object sender, EventArgs e)
         {
             // Toolbar twin of the playful-look menu item: stores 1 and restarts.
-            int Interfaccia = 1; Interaction.SaveSetting("OK_GeoMappa", "Finestra", "Interfaccia", Interfaccia.ToString()); Application.Restart();
+            Interaction.SaveSetting("OK_GeoMappa", "Finestra", "Interfaccia", "1");
+            Application.Restart();
         }
 
         private void ToolStripButton9_Click(object sender, EventArgs e)
@@ -195,7 +195,7 @@ namespace OK_GeoMappa2026
         {
             // Clicking the form background opens the same modal colour dialog as the menu item and
             // toolbar button.
-            My.MyProject.Forms.Colorefondo.ShowDialog();
+            MyProject.Forms.Colorefondo.ShowDialog();
         }
     }
 }

@@ -25,8 +25,3 @@ namespace OK_GeoMappa2026.My
         }
     }
 }
-
-// Form1.cs imports the namespace of the project's resources; the project has none of its own.
-namespace OK_GeoMappa2026.My.Resources
-{
-}
