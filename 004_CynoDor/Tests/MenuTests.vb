@@ -69,7 +69,7 @@ Public Class MenuTests
         f.TextBox1.Text = Libretto & "6|NOTA|" & vbCrLf
         f.ToolStripButton3.PerformClick()
         Assert.True(f.IsDisposed)
-        ' Form3_Closing rebuilt the booklet into provviso.txt.
+        ' Form1_Closing rebuilt the booklet into provviso.txt.
         Assert.StartsWith(Libretto & "6|NOTA|" & vbCrLf & "6|<EMP>", File.ReadAllText(Path.Combine(Cartella, "provviso.TXT")))
     End Sub
 

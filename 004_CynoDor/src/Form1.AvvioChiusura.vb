@@ -11,7 +11,7 @@ Imports CynoDor.Module4
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form3_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim ColLib As String
         Dim Testo As String
         Dim Middle As String
@@ -290,7 +290,7 @@ Partial Public Class Form1
         Me.TextBox1.SelectionStart = Len(Me.TextBox1.Text)
     End Sub
 
-    Private Sub Form3_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
+    Private Sub Form1_Closing(sender As Object, e As CancelEventArgs) Handles MyBase.Closing
         Dim NomeEXE As String
         NomeEXE = UCase(Path.GetFileName(Application.ExecutablePath))
         SaveSetting("OK_GeoMappa", NomeEXE, "TOP", Me.Top)
@@ -304,7 +304,7 @@ Partial Public Class Form1
     End Sub
 
     Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButton3.Click
-        ' Close, not Dispose: the window's closing routine (Form3_Closing) runs.
+        ' Close, not Dispose: the window's closing routine (Form1_Closing) runs.
         Me.Close()
     End Sub
 
@@ -342,7 +342,7 @@ Partial Public Class Form1
             My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\provviso.TXT", .Libretto, False, System.Text.Encoding.ASCII)
 
 
-            ' Text is the window caption, which Form3_Load set to the booklet path. When it is
+            ' Text is the window caption, which Form1_Load set to the booklet path. When it is
             ' empty, only provviso.TXT is written.
             If Text <> "" Then
                 My.Computer.FileSystem.WriteAllText(Text, .Libretto, False, System.Text.Encoding.ASCII)

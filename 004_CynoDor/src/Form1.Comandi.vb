@@ -285,14 +285,14 @@ Partial Public Class Form1
         End With
     End Sub
 
-    Private Sub Form3_Activated(sender As Object, e As EventArgs)
+    Private Sub Form1_Activated(sender As Object, e As EventArgs)
         TextBox1.Top = 0
         TextBox1.Height = ListBox2.Top - TextBox1.Top
         TextBox1.Width = ListBox2.Width
 
     End Sub
 
-    Private Sub Form3_Resize(sender As Object, e As EventArgs)
+    Private Sub Form1_Resize(sender As Object, e As EventArgs)
         TextBox1.Top = 0
         TextBox1.Height = ListBox2.Top - TextBox1.Top
         TextBox1.Width = ListBox2.Width
