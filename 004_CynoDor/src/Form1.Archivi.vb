@@ -122,7 +122,7 @@ Partial Public Class Form1
         Dim Testo As String
 
         Dim i As Long
-        Dim iCarD As Long
+        Dim iRiga As Long
         Cartella = FolderBrowserDialog1.SelectedPath
         If Trim(Cartella) = "" Then
             Exit Sub
@@ -164,12 +164,12 @@ Partial Public Class Form1
                 If Err.Number <> 0 Then Continue For
             End If
 
-            For iCarD = 0 To UBound(EsplodePerRiga) - 1
-                If InStr(EsplodePerRiga(iCarD), "6|DITTA|") > 0 Then
+            For iRiga = 0 To UBound(EsplodePerRiga) - 1
+                If InStr(EsplodePerRiga(iRiga), "6|DITTA|") > 0 Then
                     ' A line that the archive already holds as a whole line is not added again.
-                    If InStr(vbCrLf & ArchivioDitte, vbCrLf & EsplodePerRiga(iCarD) & vbCrLf) > 0 Then
+                    If InStr(vbCrLf & ArchivioDitte, vbCrLf & EsplodePerRiga(iRiga) & vbCrLf) > 0 Then
                     Else
-                        ArchivioDitte = ArchivioDitte & EsplodePerRiga(iCarD) & vbCrLf
+                        ArchivioDitte = ArchivioDitte & EsplodePerRiga(iRiga) & vbCrLf
                     End If
                 End If
             Next
@@ -205,11 +205,11 @@ Partial Public Class Form1
                 If Err.Number <> 0 Then Continue For
             End If
 
-            For iCarD = 0 To UBound(EsplodePerRiga) - 1
-                If InStr(EsplodePerRiga(iCarD), "6|PARTICELLA|") > 0 Then
-                    If InStr(vbCrLf & ArchivioDitte, vbCrLf & EsplodePerRiga(iCarD) & vbCrLf) > 0 Then
+            For iRiga = 0 To UBound(EsplodePerRiga) - 1
+                If InStr(EsplodePerRiga(iRiga), "6|PARTICELLA|") > 0 Then
+                    If InStr(vbCrLf & ArchivioDitte, vbCrLf & EsplodePerRiga(iRiga) & vbCrLf) > 0 Then
                     Else
-                        ArchivioDitte = ArchivioDitte & EsplodePerRiga(iCarD) & vbCrLf
+                        ArchivioDitte = ArchivioDitte & EsplodePerRiga(iRiga) & vbCrLf
                     End If
                 End If
             Next

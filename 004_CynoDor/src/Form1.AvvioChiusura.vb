@@ -12,15 +12,15 @@ Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim ColLib As String
+        Dim Colore As String
         Dim Testo As String
-        Dim Middle As String
-        Dim Indice
+        Dim Messaggio As String
+        Dim Righe
 
         Dim NomeEXE As String
 
-        ColLib = GetSetting("OK_GeoMappa", "Configura", "Colore", "Beige")
-        Me.BackColor = Color.FromName(ColLib)
+        Colore = GetSetting("OK_GeoMappa", "Configura", "Colore", "Beige")
+        Me.BackColor = Color.FromName(Colore)
 
         Testo = ""
         NomeEXE = UCase(Path.GetFileName(Application.ExecutablePath))
@@ -54,22 +54,22 @@ Partial Public Class Form1
             Me.Left = Val(GetSetting("OK_GeoMappa", NomeEXE, "LEFT"))
         End If
 
-        Dim A As Integer
-        Dim B As Integer
-        A = Val(GetSetting("OK_GeoMappa", NomeEXE, "HEIGHT", 500))
-        B = Val(GetSetting("OK_GeoMappa", NomeEXE, "WIDTH", 500))
+        Dim Altezza As Integer
+        Dim Larghezza As Integer
+        Altezza = Val(GetSetting("OK_GeoMappa", NomeEXE, "HEIGHT", 500))
+        Larghezza = Val(GetSetting("OK_GeoMappa", NomeEXE, "WIDTH", 500))
         ' Size is never below 500, which also covers a missing or non-numeric setting, because Val
         ' gives 0.
-        If A < 500 Then A = 500
-        If B < 500 Then B = 500
+        If Altezza < 500 Then Altezza = 500
+        If Larghezza < 500 Then Larghezza = 500
 
-        Me.Height = A
-        Me.Width = B
+        Me.Height = Altezza
+        Me.Width = Larghezza
         If Dir(CartellaOK_Geo & "\DP2000\OK_GeoMAPPA\FileDP2000Default.TXT", vbNormal) <> "" Then
             NomeLibretto = My.Computer.FileSystem.ReadAllText(CartellaOK_Geo & "\DP2000\OK_GeoMAPPA\FileDP2000Default.TXT")
-            Indice = Split(NomeLibretto, vbCrLf)
+            Righe = Split(NomeLibretto, vbCrLf)
             ' Only the first line of the default file is used as the booklet path.
-            NomeLibretto = Indice(0)
+            NomeLibretto = Righe(0)
         End If
 
 
@@ -96,16 +96,16 @@ Partial Public Class Form1
 
             TextBox1.Text = Testo
             LibrettoSplit.Libretto = Testo
-            Middle = Middle & "Libretto Vuoto ! Aggiunto Righe 0/9 generiche!" & vbCrLf
-            Middle = Middle & TextBox1.Text & vbCrLf
-            MsgBox(Middle)
+            Messaggio = Messaggio & "Libretto Vuoto ! Aggiunto Righe 0/9 generiche!" & vbCrLf
+            Messaggio = Messaggio & TextBox1.Text & vbCrLf
+            MsgBox(Messaggio)
             Form6.ShowDialog()
         End If
 
-        Indice = Split(Testo, vbCrLf)
-        ' The UBound check runs first, so Indice(1) is never read when the text has a single line.
+        Righe = Split(Testo, vbCrLf)
+        ' The UBound check runs first, so Righe(1) is never read when the text has a single line.
         ' A booklet must have row 9 right after row 0.
-        If UBound(Indice) < 1 OrElse Val(Indice(1)) <> 9 Then
+        If UBound(Righe) < 1 OrElse Val(Righe(1)) <> 9 Then
             MsgBox("Il Libretto non contiene la riga 9 dopo la riga 0 !" & vbCrLf &
                    "Utilizzare il comando 'Edita riga 0/9'!")
             Form6.ShowDialog()
@@ -120,10 +120,10 @@ Partial Public Class Form1
     Public Sub EstraiDatiDaLibretto()
         Dim SoloLibretto As String
         Dim I As Long
-        Dim V
+        Dim Righe
 
         ' The added line break ends the last row, and both loops stop at UBound - 1 to skip the
-        ' empty element that follows. Blank rows left by the Replace are dropped at 155.
+        ' empty element that follows. Blank rows left by the Replace are dropped in the second loop.
         SoloLibretto = TextBox1.Text & vbCrLf
         SoloLibretto = Replace(SoloLibretto, vbCrLf & vbCrLf, vbCrLf)
         With LibrettoSplit
@@ -136,25 +136,25 @@ Partial Public Class Form1
             .TecnicoTelefono = ""
             .TecnicoNumeroIscrizione = ""
 
-            V = Split(SoloLibretto, vbCrLf)
+            Righe = Split(SoloLibretto, vbCrLf)
 
-            For I = 0 To UBound(V) - 1
-                If InStr(V(I), "6|<TIT>") > 0 Then
+            For I = 0 To UBound(Righe) - 1
+                If InStr(Righe(I), "6|<TIT>") > 0 Then
 
-                    .Titolari = .Titolari & V(I) & vbCrLf
-                ElseIf InStr(V(I), "6|<EMP>") > 0 Then
+                    .Titolari = .Titolari & Righe(I) & vbCrLf
+                ElseIf InStr(Righe(I), "6|<EMP>") > 0 Then
                     ' Mid(..., 8) skips the seven-character tag, so the tag must start the row.
                     ' Pipes are then removed, so "6|<FIS>ABC|" gives "ABC".
-                    .EstrattoNome = Replace(Mid(V(I), 8), "|", "")
-                ElseIf InStr(V(I), "6|<FIS>") > 0 Then
-                    .TecnicoCodiceFiscale = Replace(Mid(V(I), 8), "|", "")
-                ElseIf InStr(V(I), "6|<ISC>") > 0 Then
-                    .TecnicoNumeroIscrizione = Replace(Mid(V(I), 8), "|", "")
+                    .EstrattoNome = Replace(Mid(Righe(I), 8), "|", "")
+                ElseIf InStr(Righe(I), "6|<FIS>") > 0 Then
+                    .TecnicoCodiceFiscale = Replace(Mid(Righe(I), 8), "|", "")
+                ElseIf InStr(Righe(I), "6|<ISC>") > 0 Then
+                    .TecnicoNumeroIscrizione = Replace(Mid(Righe(I), 8), "|", "")
 
-                ElseIf InStr(V(I), "6|<TEL>") > 0 Then
-                    .TecnicoTelefono = Replace(Mid(V(I), 8), "|", "")
-                ElseIf InStr(V(I), "6|<MAI>") > 0 Then
-                    .TecnicoEmail = Replace(Mid(V(I), 8), "|", "")
+                ElseIf InStr(Righe(I), "6|<TEL>") > 0 Then
+                    .TecnicoTelefono = Replace(Mid(Righe(I), 8), "|", "")
+                ElseIf InStr(Righe(I), "6|<MAI>") > 0 Then
+                    .TecnicoEmail = Replace(Mid(Righe(I), 8), "|", "")
                 End If
 
 
@@ -163,10 +163,10 @@ Partial Public Class Form1
             .Titolari = UCase(Replace(.Titolari, "|", ""))
 
             SoloLibretto = ""
-            For I = 0 To UBound(V) - 1
+            For I = 0 To UBound(Righe) - 1
                 ' The booklet shown keeps only untagged, non-blank rows. The 6|< rows live in
                 ' LibrettoSplit until RicomponiLibretto appends them again.
-                If Trim(V(I)) <> "" Then If InStr(V(I), "6|<") <= 0 Then SoloLibretto = SoloLibretto & V(I) & vbCrLf
+                If Trim(Righe(I)) <> "" Then If InStr(Righe(I), "6|<") <= 0 Then SoloLibretto = SoloLibretto & Righe(I) & vbCrLf
             Next
         End With
         TextBox1.Text = SoloLibretto
@@ -195,24 +195,24 @@ Partial Public Class Form1
             ContinuaSiNo = 0
 
             If MsgBox("Vuoi esportare il Libretto elaborato in CAD?", vbYesNo) = vbYes Then
-                Dim V As Object, Proposta As String
-                Proposta = TextBox1.Text
-                V = Split(Proposta, vbCrLf)
-                Proposta = V(0)
+                Dim V As Object, NomeDXF As String
+                NomeDXF = TextBox1.Text
+                V = Split(NomeDXF, vbCrLf)
+                NomeDXF = V(0)
 
-                V = Split(Proposta, "|")
+                V = Split(NomeDXF, "|")
                 ' Builds the DXF name from row 0. Field 1 loses its first four characters and
                 ' field 2 is trimmed, so the generic row 0 "0|10122010|1|..." gives
                 ' "OUTDXF_2010_1".
-                Proposta = "OUTDXF_" & Mid(V(1), 5) & "_" & Trim(V(2))
-                Process.Start(Application.StartupPath & "\Elab2dxf.exe", Proposta & "|" & Path.ChangeExtension(Comando, "DXF"))
+                NomeDXF = "OUTDXF_" & Mid(V(1), 5) & "_" & Trim(V(2))
+                Process.Start(Application.StartupPath & "\Elab2dxf.exe", NomeDXF & "|" & Path.ChangeExtension(Comando, "DXF"))
                 End
             End If
 
         End If
     End Sub
     Public Sub CaricaPDF()
-        Dim Titolari, Indice
+        Dim Titolari
         Dim I As Long
 
 
@@ -313,7 +313,7 @@ Partial Public Class Form1
     Public Sub RicomponiLibretto()
         Dim SoloLibretto As String
         Dim I As Long
-        Dim V
+        Dim Righe
         ' When Logato is 10, nothing is recomposed or written.
         If Logato = 10 Then Exit Sub
         With LibrettoSplit
@@ -330,15 +330,15 @@ Partial Public Class Form1
             SoloLibretto = SoloLibretto & "6|<TEL>" & .TecnicoTelefono & "|" & vbCrLf
 
 
-            V = Split(.Titolari, vbCrLf)
+            Righe = Split(.Titolari, vbCrLf)
             .Titolari = Replace(.Titolari, "6|<TIT>", "")
-            For I = 0 To UBound(V) - 1
-                V(I) = "6|<TIT>" & V(I) & "|"
+            For I = 0 To UBound(Righe) - 1
+                Righe(I) = "6|<TIT>" & Righe(I) & "|"
             Next
-            ' Each owner line in Titolari ends with vbCrLf, so the last element of V is empty. The
+            ' Each owner line in Titolari ends with vbCrLf, so the last element of Righe is empty. The
             ' loop leaves it untagged, and Join turns it into a trailing line break after the last
             ' TIT row.
-            .Libretto = SoloLibretto & Join(V, vbCrLf)
+            .Libretto = SoloLibretto & Join(Righe, vbCrLf)
             My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\provviso.TXT", .Libretto, False, System.Text.Encoding.ASCII)
 
 

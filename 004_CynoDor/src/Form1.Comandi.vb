@@ -25,44 +25,44 @@ Partial Public Class Form1
         'using the replace function to remove 
         'multiple occurrences from a string
         TextBox1.Text = Replace(TextBox1.Text, "6|---|" & vbCrLf, "")
-        Dim min As Object
-        min = Split(TextBox1.Text, vbCrLf)
+        Dim Righe As Object
+        Righe = Split(TextBox1.Text, vbCrLf)
         Dim I As Long
         ' Split leaves an empty piece after a trailing CrLf, and this bound skips it. A last line
         ' without CrLf is never examined either.
-        For I = 0 To UBound(min) - 1
+        For I = 0 To UBound(Righe) - 1
 
-            If InStr(min(I), "***** Relazione") > 0 Then min(I) = "6|---|" & vbCrLf & min(I)
+            If InStr(Righe(I), "***** Relazione") > 0 Then Righe(I) = "6|---|" & vbCrLf & Righe(I)
 
             ' Once a separator is prepended, this element starts with "6|", so Val reads it as 6
             ' in the loops below; the type-7 loop reads the row's own type without it.
-            If Mid(min(I), 1, 2) = "1|" Then min(I) = "6|---|" & vbCrLf & min(I)
-            If Mid(min(I), 1, 2) = "4|" Then min(I) = "6|---|" & vbCrLf & min(I)
-            If InStr(min(I), "6|Dati per ag") > 0 Then min(I) = "6|---|" & vbCrLf & min(I)
+            If Mid(Righe(I), 1, 2) = "1|" Then Righe(I) = "6|---|" & vbCrLf & Righe(I)
+            If Mid(Righe(I), 1, 2) = "4|" Then Righe(I) = "6|---|" & vbCrLf & Righe(I)
+            If InStr(Righe(I), "6|Dati per ag") > 0 Then Righe(I) = "6|---|" & vbCrLf & Righe(I)
         Next
-        For I = 0 To UBound(min) - 1
+        For I = 0 To UBound(Righe) - 1
             ' Only the first type-7 line gets a separator. If the line above it is type 6, the
             ' separator goes above that line instead, so the type-6 line stays with the type-7
             ' block.
-            If Val(min(I)) = 7 Then
-                If Val(Replace(min(I - 1), "6|---|" & vbCrLf, "")) = 6 Then
-                    min(I - 1) = "6|---|" & vbCrLf & min(I - 1)
+            If Val(Righe(I)) = 7 Then
+                If Val(Replace(Righe(I - 1), "6|---|" & vbCrLf, "")) = 6 Then
+                    Righe(I - 1) = "6|---|" & vbCrLf & Righe(I - 1)
                     Exit For
                 Else
-                    min(I) = "6|---|" & vbCrLf & min(I)
+                    Righe(I) = "6|---|" & vbCrLf & Righe(I)
                     Exit For
                 End If
             End If
         Next
-        ' Starting at 1 keeps min(I - 1) in range. Only the first type-8 line that follows a non-8
+        ' Starting at 1 keeps Righe(I - 1) in range. Only the first type-8 line that follows a non-8
         ' line is marked.
-        For I = 1 To UBound(min) - 1
-            If Val(min(I)) = 8 And Not Val(min(I - 1)) = 8 Then
-                min(I) = "6|---|" & vbCrLf & min(I)
+        For I = 1 To UBound(Righe) - 1
+            If Val(Righe(I)) = 8 And Not Val(Righe(I - 1)) = 8 Then
+                Righe(I) = "6|---|" & vbCrLf & Righe(I)
                 Exit For
             End If
         Next
-        TextBox1.Text = Join(min, vbCrLf)
+        TextBox1.Text = Join(Righe, vbCrLf)
         TextBox1.SelectionStart = Len(TextBox1.Text)
     End Sub
 
@@ -190,24 +190,24 @@ Partial Public Class Form1
             My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\Temp_Titolari.TXT", .Titolari, False, System.Text.Encoding.UTF8)
             Dim ed As String
             ed = CartellaOK_Geo & "\temp\Temp_Titolari.TXT"
-            Dim x As Process
-            x = Process.Start("NOTEPAD.EXE", ed)
+            Dim Editor As Process
+            Editor = Process.Start("NOTEPAD.EXE", ed)
             ' This blocks the form until Notepad is closed. Only then is the edited file read
             ' back.
-            x.WaitForExit()
+            Editor.WaitForExit()
             ed = My.Computer.FileSystem.ReadAllText(CartellaOK_Geo & "\temp\Temp_Titolari.TXT")
 
             ' A CrLf is appended so the last typed line is terminated and survives the UBound - 1
             ' loop. Blank and whitespace-only lines are then dropped.
             ed = Replace(ed & vbCrLf, vbCrLf & vbCrLf, vbCrLf)
 
-            Dim a
+            Dim Righe
 
-            a = Split(ed, vbCrLf)
+            Righe = Split(ed, vbCrLf)
             ed = ""
-            For I = 0 To UBound(a) - 1
-                If Not Trim(a(I)) = "" Then
-                    ed = ed & a(I) & vbCrLf
+            For I = 0 To UBound(Righe) - 1
+                If Not Trim(Righe(I)) = "" Then
+                    ed = ed & Righe(I) & vbCrLf
                 End If
             Next
             .Titolari = UCase(ed)
@@ -253,12 +253,12 @@ Partial Public Class Form1
 
         ed = My.Computer.FileSystem.ReadAllText(DrivePregeoProg & "\pregeo\estratti\" & LibrettoSplit.EstrattoNome)
         Dim J As Long
-        Dim a
-        a = Split(ed, vbCrLf)
+        Dim Righe
+        Righe = Split(ed, vbCrLf)
         ed = ""
-        For J = 0 To UBound(a) - 1
-            If InStr(a(J), "6|DITTA|") > 0 Then
-                ed = ed & a(J) & vbCrLf
+        For J = 0 To UBound(Righe) - 1
+            If InStr(Righe(J), "6|DITTA|") > 0 Then
+                ed = ed & Righe(J) & vbCrLf
             End If
         Next
         ' Extracted "6|DITTA|" lines are appended to the current owners, not replacing them.
@@ -381,45 +381,45 @@ Partial Public Class Form1
 
     Private Sub ToolStripButton28_Click(sender As Object, e As EventArgs) Handles ToolStripButton28.Click
         Dim I As Long
-        Dim T1 As String
-        T1 = ""
-        Dim min, A
-        min = Split(TextBox1.Text, vbCrLf)
+        Dim Schema As String
+        Schema = ""
+        Dim Righe, Campi
+        Righe = Split(TextBox1.Text, vbCrLf)
         ' Starting at 1 means the first line never appears in the outline. A line that meets more
         ' than one condition below is written more than once.
-        For I = 1 To UBound(min) - 1
+        For I = 1 To UBound(Righe) - 1
 
-            If Val(min(I)) = 1 Then
+            If Val(Righe(I)) = 1 Then
                 ' Type-1 lines are set off by a blank line so each one heads its group.
-                T1 = T1 & vbCrLf & min(I) & vbCrLf
+                Schema = Schema & vbCrLf & Righe(I) & vbCrLf
             End If
-            If Val(min(I)) = 2 And Not Val(min(I - 1)) = 1 Then
-                A = Split(min(I), "|")
+            If Val(Righe(I)) = 2 And Not Val(Righe(I - 1)) = 1 Then
+                Campi = Split(Righe(I), "|")
                 ' A type-2 line not directly after a type-1 line is kept only when its second
                 ' field is 3 characters ending in "00".
-                If Len(A(1)) = 3 And Microsoft.VisualBasic.Right(A(1), 2) = "00" Then
-                    T1 = T1 & min(I) & vbCrLf
+                If Len(Campi(1)) = 3 And Microsoft.VisualBasic.Right(Campi(1), 2) = "00" Then
+                    Schema = Schema & Righe(I) & vbCrLf
 
                 End If
 
             End If
-            If Val(min(I)) > 2 And Not Val(min(I - 1)) = 1 Then
-                A = Split(min(I), "|")
+            If Val(Righe(I)) > 2 And Not Val(Righe(I - 1)) = 1 Then
+                Campi = Split(Righe(I), "|")
                 ' For types above 2, the second field must be exactly "000".
-                If Len(A(1)) = 3 And Microsoft.VisualBasic.Right(A(1), 3) = "000" Then
-                    T1 = T1 & min(I) & vbCrLf
+                If Len(Campi(1)) = 3 And Microsoft.VisualBasic.Right(Campi(1), 3) = "000" Then
+                    Schema = Schema & Righe(I) & vbCrLf
                 End If
 
             End If
-            If Val(min(I)) = 2 And Val(min(I - 1)) = 1 Then
-                T1 = T1 & min(I) & vbCrLf
+            If Val(Righe(I)) = 2 And Val(Righe(I - 1)) = 1 Then
+                Schema = Schema & Righe(I) & vbCrLf
             End If
-            If Val(min(I)) = 2 And InStr(min(I), "2|PF") > 0 Then
-                T1 = T1 & min(I) & vbCrLf
+            If Val(Righe(I)) = 2 And InStr(Righe(I), "2|PF") > 0 Then
+                Schema = Schema & Righe(I) & vbCrLf
             End If
         Next
 
-        My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\SchemaLibretto.txt", T1, False, System.Text.Encoding.ASCII)
+        My.Computer.FileSystem.WriteAllText(CartellaOK_Geo & "\temp\SchemaLibretto.txt", Schema, False, System.Text.Encoding.ASCII)
         Process.Start("Notepad.exe", CartellaOK_Geo & "\temp\SchemaLibretto.txt")
     End Sub
 

@@ -12,9 +12,9 @@ Partial Public Class Form1
 		End If
 
 
-		Dim Cosa As String, Cont As Long, NuovaRiga As String
+		Dim Cosa As String, Cont As Long, SenzaEtichette As String
 
-		NuovaRiga = ""
+		SenzaEtichette = ""
 
 		With LibrettoSplit
 
@@ -28,17 +28,15 @@ Partial Public Class Form1
 #Enable Warning BC42016 ' Conversione implicita da 'Generic.IEnumerable(Of Char)' a 'Object'.
 
 
-			NuovaRiga = ""
+			SenzaEtichette = ""
 			For Cont = 0 To UBound(Matr) - 1
-				' Rows containing "6|<" are left out of NuovaRiga, whose first row supplies the
-				' .dat name below.
+				' Rows containing "6|<" are left out of SenzaEtichette, whose first row supplies
+				' the .dat name below.
 				If InStr(Matr(Cont), "6|<") < 1 Then
-					NuovaRiga &= Matr(Cont) & vbNewLine
+					SenzaEtichette &= Matr(Cont) & vbNewLine
 				End If
 			Next Cont
 
-
-			Cosa = NuovaRiga
 
 			If .EstrattoNome = "" Then
 				If .LibrettoTipologiaPregeo <> "CM" Then
@@ -58,10 +56,10 @@ Partial Public Class Form1
 						pro.Dispose()
 
 						If Dir(CartellaOK_Geo + "\TEMP\ESTRATTOASSOCIATO.txt") <> "" Then
-							Dim Iof As String = My.Computer.FileSystem.ReadAllText(CartellaOK_Geo + "\TEMP\ESTRATTOASSOCIATO.txt")
+							Dim EstrattoScelto As String = My.Computer.FileSystem.ReadAllText(CartellaOK_Geo + "\TEMP\ESTRATTOASSOCIATO.txt")
 							' Only the upper-cased file name is kept, e.g. a path ending in
 							' "\estr1.pdf" gives "ESTR1.PDF".
-							Cosa = UCase(System.IO.Path.GetFileName(Iof))
+							Cosa = UCase(System.IO.Path.GetFileName(EstrattoScelto))
 						Else
 							Cosa = "N"
 						End If
@@ -83,13 +81,12 @@ Partial Public Class Form1
 			' The file gets .SoloLibretto, not the filtered rows, in the system ANSI code page.
 			My.Computer.FileSystem.WriteAllText(CartellaOK_Geo + "\TEMP\IMPORTA_LIBRETTO.TXT", .SoloLibretto, False, Encoding.Default)
 
-			Dim Marker As Object = Split(NuovaRiga, vbNewLine)
-			Dim Mark As Object = Split(Marker(0), "|")
+			Dim Righe As Object = Split(SenzaEtichette, vbNewLine)
+			Dim Campi As Object = Split(Righe(0), "|")
 
 			' The .dat name is characters 7-8 of field 1 plus field 2 of the first kept row, e.g.
 			' "ABCDEFGH" and "123" give "GH123".
-			Cosa = Mid(Mark(1), 7, 2) & Mark(2)
-			.NomeLibrettoDat = Cosa
+			.NomeLibrettoDat = Mid(Campi(1), 7, 2) & Campi(2)
 
 		End With
 
@@ -170,11 +167,11 @@ Partial Public Class Form1
 
 			End If
 
-			Dim Estensione As String = "1234567890"
+			Dim Cifre As String = "1234567890"
 
 			' Every character must be a digit 0-9, so spaces and signs are rejected.
 			For Cont = 1 To Len(Data)
-				If InStr(Estensione, Mid(Data, Cont, 1)) < 1 Then
+				If InStr(Cifre, Mid(Data, Cont, 1)) < 1 Then
 					MsgBox("Protocollo errato! Deve essere un numero!")
 					Exit Sub
 				End If

@@ -3,44 +3,42 @@ Partial Public Class Form1
 
     Private Sub RendiLibrettoAltimetricoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RendiLibrettoAltimetricoToolStripMenuItem.Click
         Dim g As Integer
-        Dim TestoFinale As String
-        Dim Riga As Object = Split(TextBox1.Text, vbCrLf)
-        Dim CampoDistanza As Object
-        Dim CurGrid As String
+        Dim Righe As Object = Split(TextBox1.Text, vbCrLf)
+        Dim Campi As Object
+        Dim AltezzaStazione As String
         ' The last element after splitting is skipped, so a final line with no trailing CRLF is
         ' never changed.
-        For g = 0 To UBound(Riga) - 1
+        For g = 0 To UBound(Righe) - 1
             ' Lines containing a comma are left untouched.
-            If Not InStr(Riga(g), ",") > 0 Then
-                CampoDistanza = Split(Riga(g), "|")
+            If Not InStr(Righe(g), ",") > 0 Then
+                Campi = Split(Righe(g), "|")
                 ' Val reads the leading number, so a line that does not start with 1 or 2 stays as
                 ' it is.
-                Select Case Val(CampoDistanza(0))
+                Select Case Val(Campi(0))
                     Case 1
                         ' A trailing "|" adds an empty element, so UBound 3 means three fields.
                         ' For example, "1|A|B|" becomes "1|A|1.50|B|".
-                        If UBound(CampoDistanza) = 3 Then ' manca la prospettiva
-                            TestoFinale = CampoDistanza(0) & "|" & CampoDistanza(1) & "|" & "1.50" & "|" & CampoDistanza(2) & "|"
-                            Riga(g) = TestoFinale
-                            CurGrid = "1.50"
-                        ElseIf UBound(CampoDistanza) = 4 Then
-                            ' CurGrid carries the height from the last type-1 row into the type-2
-                            ' rows that follow it. Before any type-1 row it is unset, and that
+                        If UBound(Campi) = 3 Then ' manca la prospettiva
+                            Righe(g) = Campi(0) & "|" & Campi(1) & "|" & "1.50" & "|" & Campi(2) & "|"
+                            AltezzaStazione = "1.50"
+                        ElseIf UBound(Campi) = 4 Then
+                            ' AltezzaStazione carries the height from the last type-1 row into the
+                            ' type-2 rows that follow it. Before any type-1 row it is unset, and that
                             ' field is written empty.
-                            CurGrid = CampoDistanza(2)
+                            AltezzaStazione = Campi(2)
                         End If
                     Case 2
-                        If UBound(CampoDistanza) = 6 Then
-                            Riga(g) = CampoDistanza(0) & "|" & CampoDistanza(1) & "|" & CampoDistanza(2) & "|" & CampoDistanza(3) & "|" & CampoDistanza(4) & "|" & CurGrid & "|" & CampoDistanza(5) & "|"
-                        ElseIf UBound(CampoDistanza) = 5 Then
-                            ' A five-field row gets "100.000" as its fourth field and CurGrid as
-                            ' its sixth. For example, "2|P|A|D|Z|" becomes "2|P|A|100.000|D|h|Z|".
-                            Riga(g) = CampoDistanza(0) & "|" & CampoDistanza(1) & "|" & CampoDistanza(2) & "|" & "100.000" & "|" & CampoDistanza(3) & "|" & CurGrid & "|" & CampoDistanza(4) & "|"
+                        If UBound(Campi) = 6 Then
+                            Righe(g) = Campi(0) & "|" & Campi(1) & "|" & Campi(2) & "|" & Campi(3) & "|" & Campi(4) & "|" & AltezzaStazione & "|" & Campi(5) & "|"
+                        ElseIf UBound(Campi) = 5 Then
+                            ' A five-field row gets "100.000" as its fourth field and AltezzaStazione
+                            ' as its sixth. For example, "2|P|A|D|Z|" becomes "2|P|A|100.000|D|h|Z|".
+                            Righe(g) = Campi(0) & "|" & Campi(1) & "|" & Campi(2) & "|" & "100.000" & "|" & Campi(3) & "|" & AltezzaStazione & "|" & Campi(4) & "|"
                         End If
                 End Select
             End If
         Next
-        TextBox1.Text = Join(Riga, vbCrLf)
+        TextBox1.Text = Join(Righe, vbCrLf)
         TextBox1.SelectionStart = 0
         TextBox1.SelectionLength = 0
     End Sub
@@ -51,17 +49,17 @@ Partial Public Class Form1
         If cDlg.ShowDialog = DialogResult.OK Then
             FileRemoto = cDlg.FileName
             Dim DaImportare As String = My.Computer.FileSystem.ReadAllText(FileRemoto)
-            Dim curcampo As Object = Split(DaImportare, vbCrLf)
+            Dim Righe As Object = Split(DaImportare, vbCrLf)
             ' After the split, the string is reused as the output buffer.
             DaImportare = ""
-            Dim campoLibretti As Object
+            Dim Campi As Object
             Dim h As Integer
-            For h = 0 To UBound(curcampo)
-                campoLibretti = Split(curcampo(h), ",")
-                If campoLibretti(0) = "<LIBRETTO>" Then
+            For h = 0 To UBound(Righe)
+                Campi = Split(Righe(h), ",")
+                If Campi(0) = "<LIBRETTO>" Then
                     ' Mid from position 12 drops the 11 characters of "<LIBRETTO>," and keeps the
                     ' rest of the line.
-                    DaImportare = DaImportare & Mid(curcampo(h), 12) & vbCrLf
+                    DaImportare = DaImportare & Mid(Righe(h), 12) & vbCrLf
                 End If
             Next
             TextBox1.Text = DaImportare
@@ -76,25 +74,25 @@ Partial Public Class Form1
     End Sub
 
     Private Sub CopiaCensuarioPerFoglioElettronicoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CopiaCensuarioPerFoglioElettronicoToolStripMenuItem.Click
-        Dim tempA As String
+        Dim Censuario As String
         Dim i As Integer
-        Dim CampoRiga As Object
-        Dim tempFin As String
+        Dim Righe As Object
+        Dim Tabella As String
 
-        CampoRiga = Split(TextBox1.Text, vbCrLf)
-        For i = 0 To UBound(CampoRiga)
+        Righe = Split(TextBox1.Text, vbCrLf)
+        For i = 0 To UBound(Righe)
             ' Only lines exactly 70 characters long are copied as land-register rows.
-            If Len(CampoRiga(i)) = 70 Then
-                tempA = tempA & CampoRiga(i) & vbCrLf
+            If Len(Righe(i)) = 70 Then
+                Censuario = Censuario & Righe(i) & vbCrLf
             End If
         Next
         ' Tabs let a spreadsheet split the fields into columns.
-        tempFin = Replace(tempA, "|", vbTab)
+        Tabella = Replace(Censuario, "|", vbTab)
 
         ' With no rows found the result is unset, and VB compares an unset string as equal to "".
-        If tempFin <> "" Then
-            Clipboard.SetText(tempFin)
-            MsgBox(tempFin)
+        If Tabella <> "" Then
+            Clipboard.SetText(Tabella)
+            MsgBox(Tabella)
         Else
             MsgBox("Nessun Censuario da copiare!")
         End If
@@ -103,8 +101,8 @@ Partial Public Class Form1
     Private Sub DaTrimble5600JobToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DaTrimble5600JobToolStripMenuItem.Click
         Dim cDlg As New OpenFileDialog With {.Filter = "Trimble 5600 file (*.JOB)|*.JOB", .Multiselect = False, .RestoreDirectory = False}
         Dim DaImportare As String
-        Dim curcampo As Object
-        Dim campoLibretti As Object
+        Dim Righe As Object
+        Dim Campi As Object
         Dim h As Integer
         Dim fProgetto As String = Nothing
         Dim fNumColl As String = Nothing
@@ -116,7 +114,7 @@ Partial Public Class Form1
         If cDlg.ShowDialog = DialogResult.OK Then
             FileRemoto = cDlg.FileName
             DaImportare = My.Computer.FileSystem.ReadAllText(FileRemoto)
-            curcampo = Split(DaImportare, vbCrLf)
+            Righe = Split(DaImportare, vbCrLf)
             '0|16022026|9999|G693|0010|1|COGNOME NOME|GEOMETRA|PADOVA|
             '9|10|10|20|0|PREGEO 10.00-G,APAG 2.15|FR|STAZIONE TOTALE|
             DaImportare = "0|16022026|9999|G693|0010|1|COGNOME NOME|GEOMETRA|PADOVA|" & vbCrLf &
@@ -124,36 +122,36 @@ Partial Public Class Form1
             Dim fOra As String
             Dim fData As String
 
-            For h = 0 To UBound(curcampo) - 1
-                campoLibretti = Split(curcampo(h), "=")
-                Select Case campoLibretti(0)
+            For h = 0 To UBound(Righe) - 1
+                Campi = Split(Righe(h), "=")
+                Select Case Campi(0)
 
                     Case "2" ' operatore
-                        fOperatore = campoLibretti(1)
+                        fOperatore = Campi(1)
 
                     Case "4"
-                        fProgetto = campoLibretti(1)
+                        fProgetto = Campi(1)
 
                     Case "3" ' data
-                        fData = campoLibretti(1)
+                        fData = Campi(1)
                         ' The operator and project come from keys 2 and 4 seen earlier in the
                         ' file. If they appear after key 3, those fields are written empty.
                         DaImportare = DaImportare & "1|" & fOperatore & "|" & fData & "|" & fProgetto & "|" & vbCrLf
 
                     Case "5" ' numero stazione
-                        fNumStaz = campoLibretti(1)
+                        fNumStaz = Campi(1)
 
                     Case "6"
-                        fNumColl = campoLibretti(1)
+                        fNumColl = Campi(1)
 
                     Case "7"
-                        fCampo1 = campoLibretti(1)
+                        fCampo1 = Campi(1)
 
                     Case "8"
-                        fCampo2 = campoLibretti(1)
+                        fCampo2 = Campi(1)
 
                     Case "9"
-                        fOra = campoLibretti(1)
+                        fOra = Campi(1)
                         '2|016|STZ 1|269|004|NP|NP|
                         DaImportare = DaImportare & "2|" & fNumStaz & "|" & fCampo1 & "|" & fCampo2 & "|" & fOra & "|" & fNumColl & "|" & fProgetto & "|" & vbCrLf
                 End Select

@@ -211,8 +211,8 @@ Partial Class Form10
             Dim Zero As Double = 0
             If RadioButton2.Checked And Precedente IsNot Nothing Then Zero = Direzione(PS, P(Precedente))
             If RadioButton3.Checked Then
-                Dim Comune() As String = Misurati.FirstOrDefault(Function(Q) RifOss.ContainsKey(S & "|" & Q(0)))
-                If Comune IsNot Nothing Then Zero = Direzione(PS, Comune) - Val(RifOss(S & "|" & Comune(0))(2))
+                Dim Condiviso() As String = Misurati.FirstOrDefault(Function(Q) RifOss.ContainsKey(S & "|" & Q(0)))
+                If Condiviso IsNot Nothing Then Zero = Direzione(PS, Condiviso) - Val(RifOss(S & "|" & Condiviso(0))(2))
             End If
 
             PuntiStazione.Items.Clear()
