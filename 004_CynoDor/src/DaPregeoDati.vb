@@ -6,11 +6,9 @@ Public Class DaPregeoDati
     End Sub
 
     Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged
-        Dim mioTesto As String
         ' Items hold the full paths returned by GetFiles, so the selected entry can be read
         ' directly.
-        mioTesto = My.Computer.FileSystem.ReadAllText(CStr(ListBox1.Items(ListBox1.SelectedIndex)))
-        TextBox1.Text = mioTesto
+        TextBox1.Text = My.Computer.FileSystem.ReadAllText(ListBox1.Items(ListBox1.SelectedIndex))
     End Sub
 
     Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButton3.Click

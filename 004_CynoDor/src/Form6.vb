@@ -27,7 +27,7 @@ Public Class Form6
         DataGridView1.EndEdit()
         Dim Zero As String = "0|", Nove As String = "9|"
         For Each Riga As DataGridViewRow In DataGridView1.Rows
-            Dim Valore As String = Trim(CStr(Riga.Cells(2).Value & ""))
+            Dim Valore As String = Trim(Riga.Cells(2).Value & "")
             If Valore = "" AndAlso Riga.Index <> DataGridView1.Rows.Count - 1 Then
                 MsgBox("Campo vuoto nella riga " & Riga.Cells(0).Value & ": " & Riga.Cells(1).Value)
                 Exit Sub
