@@ -2,9 +2,8 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' The dialogs that the main window opens (jobs C16, C17, C19, C21, C23, C31), each from its
-''' entry on a booklet of two stations and a dozen observations, and the rules of LibrettoPunti
-''' that they rest on.
+''' The dialogs that the main window opens, each from its entry on a booklet of two stations and
+''' a dozen observations, and the rules of LibrettoPunti that they rest on.
 ''' </summary>
 Public Class DialoghiTests
     Implements IDisposable
@@ -44,7 +43,7 @@ Public Class DialoghiTests
     End Function
 
     <Fact>
-    Public Sub C1_AvvioConLibrettoVuoto_ApreEditRigaZeroNove()
+    Public Sub AvvioConLibrettoVuoto_ApreEditRigaZeroNove()
         Dim f As Form1 = Nothing
         ConDialogo(Of Form6)(Sub() f = Principale(""), Sub(d)
                                                           d.DataGridView1.Rows(5).Cells(2).Value = "BIANCHI LUCA"
@@ -56,7 +55,7 @@ Public Class DialoghiTests
     End Sub
 
     <Fact>
-    Public Sub C19_EditRigaZeroNove_RiportaLeRigheInTesta()
+    Public Sub EditRigaZeroNove_RiportaLeRigheInTesta()
         ' Row 9 after the others: the start asks for it and Form6 puts it back at the head. The
         ' tagged rows, kept aside while the booklet is shown, stay through each edit.
         Dim Etichette As String = "6|<EMP>H007.EMP|" & vbCrLf & "6|<TIT>ROSSI MARIO|" & vbCrLf
@@ -91,7 +90,7 @@ Public Class DialoghiTests
     End Sub
 
     <Fact>
-    Public Sub C17_RiordinaRinumeraPunti_OgniRigaEOrdineDelleStazioni()
+    Public Sub RiordinaRinumeraPunti_OgniRigaEOrdineDelleStazioni()
         Dim f As Form1 = Apri()
         ConDialogo(Of Form5)(AddressOf f.ToolStripButton12.PerformClick, Sub(d)
                                                                               d.DataGridView1.Rows(1).Cells(1).Value = "201"
@@ -125,7 +124,7 @@ Public Class DialoghiTests
     End Sub
 
     <Fact>
-    Public Sub C16_RinumeraStazionePunti_LaStazioneEIPuntiBattutiDaLei()
+    Public Sub RinumeraStazionePunti_LaStazioneEIPuntiBattutiDaLei()
         Dim f As Form1 = Apri()
         ConDialogo(Of RinumeraStazione)(AddressOf f.ToolStripButton11.PerformClick, Sub(d)
                                                                                          d.ComboBox1.Text = "999" : d.TextBox1.Text = "300" : d.TextBox2.Text = "301"
@@ -145,7 +144,7 @@ Public Class DialoghiTests
     End Sub
 
     <Fact>
-    Public Sub C21_ImportaRighe8DaTAF_SoloIPuntiScelti()
+    Public Sub ImportaRighe8DaTAF_SoloIPuntiScelti()
         Dim f As Form1 = Apri()
         Dim Taf As String = Path.Combine(Cartella, "PF.TAF")
         File.WriteAllText(Taf, "TAF D040 0220" & vbCrLf & "PF01/0220/D040|5034567.120|1723456.780|PF01 SPIGOLO FABBRICATO" & vbCrLf &
@@ -164,7 +163,7 @@ Public Class DialoghiTests
     End Sub
 
     <Fact>
-    Public Sub C23_RinumeraPuntoInRiga8_SoloRighe7E8()
+    Public Sub RinumeraPuntoInRiga8_SoloRighe7E8()
         Dim f As Form1 = Apri()
         ConDialogo(Of RinumeraRiga8)(AddressOf f.RinumeraPuntiInRighe78ToolStripMenuItem.PerformClick, Sub(d)
                                                                                                             d.ComboBox1.Text = "200" : d.TextBox1.Text = "210"
@@ -182,7 +181,7 @@ Public Class DialoghiTests
     End Sub
 
     <Fact>
-    Public Sub C23_ImportaPuntiDaEstratto_DallaCartellaEstrattiDiPregeo()
+    Public Sub ImportaPuntiDaEstratto_DallaCartellaEstrattiDiPregeo()
         Dim f As Form1 = Apri()
         DrivePregeoProg = Path.Combine(Cartella, "Drive")
         Directory.CreateDirectory(Path.Combine(DrivePregeoProg, "pregeo", "estratti"))
@@ -209,7 +208,7 @@ Public Class DialoghiTests
     End Sub
 
     <Fact>
-    Public Sub C31_CalcolaLibrettoCelerimetrico_CoordinateLocaliPerStazione()
+    Public Sub CalcolaLibrettoCelerimetrico_CoordinateLocaliPerStazione()
         Dim f As Form1 = Apri()
         Dim Risultato As String() = Nothing
         ConDialogo(Of CalcoloCelerimetrico)(AddressOf f.ToolStripMenuItem4.PerformClick, Sub(d)

@@ -4,9 +4,8 @@ Imports UglyToad.PdfPig.Writer
 Imports Xunit
 
 ''' <summary>
-''' CynoDor's booklet core through its main window (jobs C1-C5, C11, C13, C15, C25-C27, C35), and
-''' the routines it rests on: EsplodiLibretto, SplitRigaZeroNove, EsplodiPDFPubblicoPregeo,
-''' EstraiDatiDaLibretto and RicomponiLibretto.
+''' CynoDor's booklet core through its main window, and the routines it rests on: EsplodiLibretto,
+''' SplitRigaZeroNove, EsplodiPDFPubblicoPregeo, EstraiDatiDaLibretto and RicomponiLibretto.
 ''' </summary>
 Public Class LibrettoTests
     Implements IDisposable
@@ -38,7 +37,7 @@ Public Class LibrettoTests
     End Function
 
     <Fact>
-    Public Sub C1_Avvio_AprendoIlLibrettoDiDefault()
+    Public Sub Avvio_AprendoIlLibrettoDiDefault()
         Dim Libretto As String = Scrivi("lavoro.dat", Corpo & Etichette)
         Directory.CreateDirectory(Path.Combine(Cartella, "DP2000", "OK_GeoMAPPA"))
         Scrivi(Path.Combine("DP2000", "OK_GeoMAPPA", "FileDP2000Default.TXT"), Libretto & vbCrLf & "altro" & vbCrLf)
@@ -54,7 +53,7 @@ Public Class LibrettoTests
     End Sub
 
     <Fact>
-    Public Sub C1_Chiusura_SalvaPosizioneELibretto_SoloFuoriDallaDemo()
+    Public Sub Chiusura_SalvaPosizioneELibretto_SoloFuoriDallaDemo()
         Dim Libretto As String = Scrivi("lavoro.dat", Corpo & Etichette)
         Directory.CreateDirectory(Path.Combine(Cartella, "DP2000", "OK_GeoMAPPA"))
         Scrivi(Path.Combine("DP2000", "OK_GeoMAPPA", "FileDP2000Default.TXT"), Libretto)
@@ -81,7 +80,7 @@ Public Class LibrettoTests
     End Sub
 
     <Fact>
-    Public Sub C2_DaDat_SpostaLeRigheEtichettate_AnnullatoNonCambiaNulla()
+    Public Sub DaDat_SpostaLeRigheEtichettate_AnnullatoNonCambiaNulla()
         Dim f = Principale(Corpo)
         FileScelti.Enqueue(Scrivi("altro.dat", Nove & vbCrLf & Etichette & "1|300|1.400||" & vbCrLf))
         f.ToolStripButton18.PerformClick()
@@ -94,7 +93,7 @@ Public Class LibrettoTests
     End Sub
 
     <Fact>
-    Public Sub C3_DaTxt_LibrettoPubblicoConTag()
+    Public Sub DaTxt_LibrettoPubblicoConTag()
         Dim f = Principale(Corpo)
         FileScelti.Enqueue(Scrivi("pubblico.txt", "Libretto pubblico" & vbCrLf & "[TAG LIBRETTO]" & vbCrLf & Corpo &
             "[TAG POSSESSORI]" & vbCrLf & "NERI PAOLO" & vbCrLf & "[TAG CODICE FISCALE]" & vbCrLf & "NRIPLA60B02F205Z" & vbCrLf))
@@ -123,7 +122,7 @@ Public Class LibrettoTests
     End Function
 
     <Fact>
-    Public Sub C4_DaPdf_CreaIlDatEPortaEtichetteEProposta()
+    Public Sub DaPdf_CreaIlDatEPortaEtichetteEProposta()
         Dim f = Principale(Corpo)
         Dim NomePdf As String = Pdf("pubblico.pdf", "[TAG LIBRETTO]", Zero, Nove, "1|100|1.500||",
             "[TAG PROPOSTA]", "6|PARTICELLA|12|", "[TAG POSSESSORI]", "NERI PAOLO", "GIALLI ADA",
@@ -155,7 +154,7 @@ Public Class LibrettoTests
     End Sub
 
     <Fact>
-    Public Sub C5_DaClipboard_VuotaAvvisa()
+    Public Sub DaClipboard_VuotaAvvisa()
         Dim f = Principale(Corpo)
         Clipboard.Clear()
         f.DaClipBoardToolStripMenuItem.PerformClick()
@@ -173,7 +172,7 @@ Public Class LibrettoTests
     End Sub
 
     <Fact>
-    Public Sub C11_Nuovo_RigheZeroNoveConIlTecnico()
+    Public Sub Nuovo_RigheZeroNoveConIlTecnico()
         Dim f = Principale(Corpo & Etichette)
         LibrettoSplit.TecnicoCognome = "ROSSI" : LibrettoSplit.TecnicoNome = "MARIO"
         LibrettoSplit.TecnicoQualifica = "GEOMETRA" : LibrettoSplit.TecnicoProvincia = "PADOVA"
@@ -183,7 +182,7 @@ Public Class LibrettoTests
     End Sub
 
     <Fact>
-    Public Sub C13_SalvaConNome_SenzaRigheDelTecnico_DemoEVuotoAvvisano()
+    Public Sub SalvaConNome_SenzaRigheDelTecnico_DemoEVuotoAvvisano()
         Dim f = Principale(Corpo)
         f.ToolStripButton16.PerformClick()
         Logato = 1
@@ -206,7 +205,7 @@ Public Class LibrettoTests
     End Sub
 
     <Fact>
-    Public Sub C15_MostraSchema_StazioniEPrimeOsservazioni()
+    Public Sub MostraSchema_StazioniEPrimeOsservazioni()
         Dim f = Principale(Corpo & "2|300|1.0000|100.0000|9.000|1.600||" & vbCrLf & "2|400|2.0000|100.0000|9.000|1.600||" & vbCrLf)
         f.ToolStripButton28.PerformClick()
         Dim Schema As String = File.ReadAllText(Path.Combine(Cartella, "temp", "SchemaLibretto.txt"))
@@ -216,7 +215,7 @@ Public Class LibrettoTests
     End Sub
 
     <Fact>
-    Public Sub C25_Verifiche_RapportoANotepad()
+    Public Sub Verifiche_RapportoANotepad()
         Dim f = Principale(Corpo)
         f.ToolStripButton21.PerformClick()
         Dim Rapporto As String = File.ReadAllText(Path.Combine(Cartella, "TEMP", "Report.TXT"))
@@ -241,7 +240,7 @@ Public Class LibrettoTests
     End Sub
 
     <Fact>
-    Public Sub C26_InserisciEliminaSeparatori()
+    Public Sub InserisciEliminaSeparatori()
         Dim Libretto As String = Corpo & "1|101|1.5||" & vbCrLf & "2|300|1|100|5|1.6||" & vbCrLf & "7|A|B|" & vbCrLf & "8|PF01|1|2|" & vbCrLf
         Dim f = Principale(Corpo)
         ' The rows after Corpo are typed, each ended with Enter, which the box's KeyDown takes.
@@ -264,7 +263,7 @@ Public Class LibrettoTests
     End Sub
 
     <Fact>
-    Public Sub C27_OkGeoMappa_AvviaIlLanciatoreEChiude()
+    Public Sub OkGeoMappa_AvviaIlLanciatoreEChiude()
         Dim f = Principale(Corpo)
         ' Only the launcher that this CynoDor started: a child of the test's own process (the
         ' parent's id is the second field after the name in /proc/<id>/stat).

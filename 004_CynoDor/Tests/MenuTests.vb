@@ -2,9 +2,8 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' The main window's menu and toolbar entries that no code handled (jobs C6, C7, C12, C18, C20,
-''' C23, C27, C29, C30, C32, C34), and Da SpyPreIII (C8) and Copia censuario (C23), each through
-''' Form1's own entry as the program joins it.
+''' The main window's menu and toolbar entries, Da SpyPreIII and Copia censuario among them, each
+''' through Form1's own entry as the program joins it.
 ''' </summary>
 Public Class MenuTests
     Implements IDisposable
@@ -40,7 +39,7 @@ Public Class MenuTests
     End Function
 
     <Fact>
-    Public Sub C6_DaPregeoDati_ApreLaFinestra()
+    Public Sub DaPregeoDati_ApreLaFinestra()
         ' Mono reads "C:\pregeo\dati" from the current folder.
         Directory.CreateDirectory(Path.Combine(Cartella, "C:", "pregeo", "dati"))
         Dim Corrente As String = Directory.GetCurrentDirectory()
@@ -53,18 +52,18 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C32_LibrettoDaDisegno_ApreForm10()
+    Public Sub LibrettoDaDisegno_ApreForm10()
         ConDialogo(Of Form10)(Sub() f.LibrettoDaDisegnoToolStripMenuItem.PerformClick(), Sub(d) d.Close())
     End Sub
 
     <Fact>
-    Public Sub C34_ScattaUnaFoto_NellArchivio()
+    Public Sub ScattaUnaFoto_NellArchivio()
         f.WwToolStripMenuItem.PerformClick()
         Assert.Single(Directory.GetFiles(Path.Combine(Cartella, "archivi", "salvaistantanea"), "*.png"))
     End Sub
 
     <Fact>
-    Public Sub C27_Chiudi_PassaPerLaChiusura()
+    Public Sub Chiudi_PassaPerLaChiusura()
         Logato = 1
         f.TextBox1.Text = Libretto & "6|NOTA|" & vbCrLf
         f.ToolStripButton3.PerformClick()
@@ -74,7 +73,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C12_Riapri_IlLibrettoDelTitoloOProvviso()
+    Public Sub Riapri_IlLibrettoDelTitoloOProvviso()
         f.TextBox1.Text = "0|modificato|"
         f.ToolStripMenuItem1.PerformClick()
         Assert.Equal(Libretto, f.TextBox1.Text)
@@ -88,7 +87,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C12_Riapri_LibrettoMancante_NonCambiaNulla()
+    Public Sub Riapri_LibrettoMancante_NonCambiaNulla()
         f.Text = Path.Combine(Cartella, "manca.dat")
         f.TextBox1.Text = "0|modificato|"
         f.ToolStripMenuItem1.PerformClick()
@@ -102,7 +101,7 @@ Public Class MenuTests
     End Function
 
     <Fact>
-    Public Sub C7_Sdr20_DueStazioni()
+    Public Sub Sdr20_DueStazioni()
         Dim NomeFile As String = Path.Combine(Cartella, "rilievo.sdr")
         File.WriteAllText(NomeFile, Sdr(
             "00NMSDR20 V03-05    0000 01-Jan-26 10:00 221111",
@@ -120,7 +119,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C8_DaSpyPre_SoloLeRigheDelLibretto()
+    Public Sub DaSpyPre_SoloLeRigheDelLibretto()
         Dim NomeFile As String = Path.Combine(Cartella, "storico.DAT")
         File.WriteAllText(NomeFile, "<TESTATA>,X" & vbCrLf & "<LIBRETTO>,0|101210|1|" & vbCrLf & "<LIBRETTO>,1|100|1.55||" & vbCrLf)
         FileScelti.Enqueue(NomeFile)
@@ -129,13 +128,13 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C7_Sdr20_DialogoAnnullato_NonCambiaNulla()
+    Public Sub Sdr20_DialogoAnnullato_NonCambiaNulla()
         f.SOKKIASET5XSDR20ToolStripMenuItem.PerformClick()
         Assert.Equal(Libretto, f.TextBox1.Text)
     End Sub
 
     <Fact>
-    Public Sub C18_EditCodici_TabellaFornitaNelleRisorse()
+    Public Sub EditCodici_TabellaFornitaNelleRisorse()
         f.EditCodiciDescrizioniToolStripMenuItem.PerformClick()
         Dim Tabella As String = Path.Combine(Cartella, "risorse", "CodiciDescrizioni.txt")
         ' Empty here: the table shipped beside CynoDor.exe is not beside the test host.
@@ -144,7 +143,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C18_Converti_CodiciDelleOsservazioni()
+    Public Sub Converti_CodiciDelleOsservazioni()
         File.WriteAllText(Path.Combine(Cartella, "risorse", "CodiciDescrizioni.txt"), "SF|SPIGOLO FABBRICATO" & vbCrLf & "RE|RECINZIONE" & vbCrLf & "STAZ A|NO" & vbCrLf)
         f.ConvertiCodiciInDescrizioniToolStripMenuItem.PerformClick()
         Assert.Equal({"1|100|1.55|STAZ A|", "2|PF01|45.1200|98.4560|12.345|1.80|SPIGOLO FABBRICATO|",
@@ -152,7 +151,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C20_RiordinaLibretto_PerSezioniEInForm4()
+    Public Sub RiordinaLibretto_PerSezioniEInForm4()
         f.ToolStripButton5.PerformClick()
         Dim Attesa = Split(Libretto, vbCrLf)
         Assert.Equal({Attesa(0), Attesa(1), Attesa(3), Attesa(4), Attesa(5), Attesa(6), Attesa(2), ""}, Righe())
@@ -173,7 +172,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C23_AggiornaFormatoData_OttoCifre()
+    Public Sub AggiornaFormatoData_OttoCifre()
         f.AggiornaFormatoDataToolStripMenuItem.PerformClick()
         Assert.Equal("0|10122010|1|D040|0220|1|ROSSI MARIO|GEOMETRA|PADOVA|", Righe()(0))
         ' The century: 20 up to this year's two digits, else 19.
@@ -183,7 +182,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C23_AggiornaFormatoData_DataErrata_NonCambiaNulla()
+    Public Sub AggiornaFormatoData_DataErrata_NonCambiaNulla()
         f.TextBox1.Text = "0|1012|1|"
         f.AggiornaFormatoDataToolStripMenuItem.PerformClick()
         Assert.Equal("0|1012|1|", f.TextBox1.Text)
@@ -191,7 +190,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C23_CopiaCensuario_RigheDiSettantaCaratteri()
+    Public Sub CopiaCensuario_RigheDiSettantaCaratteri()
         Dim Censuario As String() = {"1|0220|125|SEMINATIVO|".PadRight(69) & "|", "1|0220|126|BOSCO|".PadRight(69) & "|"}
         ' The last of them has no line break after it.
         f.TextBox1.Text = Libretto & Censuario(0) & vbCrLf & Censuario(1)
@@ -202,7 +201,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C23_CompletaNomePF_ConFoglioEComune()
+    Public Sub CompletaNomePF_ConFoglioEComune()
         ' Only the names change: row 8's description "PF01 PALO" stays as it is.
         f.CompletaNomePFToolStripMenuItem.PerformClick()
         Assert.Equal({"8|PF01/0220/A001|100.00|200.00||PF01 PALO|", "1|100|1.55|STAZ A|", "2|PF01/0220/D040|45.1200|98.4560|12.345|1.80|SF|",
@@ -210,14 +209,14 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C23_PFDaCodiceCatastaleACodiceFiscale_ComuneDellaRigaZero()
+    Public Sub PFDaCodiceCatastaleACodiceFiscale_ComuneDellaRigaZero()
         f.PFDaCodiceCatastaleACodiceFiscaleToolStripMenuItem.PerformClick()
         Assert.Equal("8|PF01/0220/D040|100.00|200.00||PF01 PALO|", Righe()(2))
         Assert.Equal(Split(Libretto, vbCrLf).Skip(3), Righe().Skip(3))
     End Sub
 
     <Fact>
-    Public Sub C29_AltezzaCarattere()
+    Public Sub AltezzaCarattere()
         f.ToolStripMenuItem8.PerformClick()
         Assert.Equal(8.0F, f.TextBox1.Font.Size)
         f.ToolStripMenuItem3.PerformClick()
@@ -225,7 +224,7 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Public Sub C30_AggiungimiAlDesk_LanciatoreSulDesktop()
+    Public Sub AggiungimiAlDesk_LanciatoreSulDesktop()
         Dim Desk As String = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
         Dim Lanciatore As String = Path.Combine(Desk, "CynoDor.desktop")
         Dim C_eraDesk As Boolean = Directory.Exists(Desk)

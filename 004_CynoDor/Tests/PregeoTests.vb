@@ -2,9 +2,9 @@ Imports System.IO
 Imports Xunit
 
 ''' <summary>
-''' Jobs C6, C10, C14, C22, C24, C28, C30: CynoDor with Pregeo (a copy of the stand-in tree
-''' stubs/pregeo, which the setting OK_GeoMappa/Pregeo/Cartella points at) and with the suite's
-''' other programs (the stand-ins of bin/).
+''' CynoDor with Pregeo (a copy of the stand-in tree stubs/pregeo, which the setting
+''' OK_GeoMappa/Pregeo/Cartella points at) and with the suite's other programs (the stand-ins of
+''' bin/).
 ''' </summary>
 Public Class PregeoTests
     Implements IDisposable
@@ -66,7 +66,7 @@ Public Class PregeoTests
     End Function
 
     <Fact>
-    Public Sub C6_DaPregeoDati_ElencaIDatDiPregeoEImportaQuelloScelto()
+    Public Sub DaPregeoDati_ElencaIDatDiPregeoEImportaQuelloScelto()
         Dim Libretto1 As String = Testo(Zero, Nove, Rilievo)
         File.WriteAllText(Path.Combine(Dati, "101234.DAT"), Libretto1)
         Dim f As Form1 = Principale(Testo(Zero, Nove))
@@ -85,7 +85,7 @@ Public Class PregeoTests
     End Sub
 
     <Fact>
-    Public Sub C10_DaPregeo_AvviaOmniaGeoEChiude()
+    Public Sub DaPregeo_AvviaOmniaGeoEChiude()
         Raggiungibili("OK_OmniaGeo.EXE")
         Dim f As Form1 = Principale(Testo(Zero, Nove))
         f.DaPregeoToolStripMenuItem.PerformClick()
@@ -94,7 +94,7 @@ Public Class PregeoTests
     End Sub
 
     <Fact>
-    Public Sub C14_SalvaElabora_TecnicoEstrattoELibrettoInPregeo()
+    Public Sub SalvaElabora_TecnicoEstrattoELibrettoInPregeo()
         File.WriteAllText(Path.Combine(Estratti, "E1.EMP"), Testo("0|15032024|T1|D040|0220|"))
         Environment.SetEnvironmentVariable("OK_GEO_OSPITE_SCELTA", "E1.EMP")
         Raggiungibili("OK_Estratti.exe")
@@ -119,7 +119,7 @@ Public Class PregeoTests
     End Sub
 
     <Fact>
-    Public Sub C14_SalPregeo_RifiutaDataProtocolloEstrattoEQuoteErrati()
+    Public Sub SalPregeo_RifiutaDataProtocolloEstrattoEQuoteErrati()
         Dim f As Form1 = Principale(Testo(Zero, Nove))
         Logato = 1
         For Each Caso As String() In {
@@ -142,7 +142,7 @@ Public Class PregeoTests
     End Sub
 
     <Fact>
-    Public Sub C22_GestioneTitolari_ModificaImportaDaEstrattoEAssocia()
+    Public Sub GestioneTitolari_ModificaImportaDaEstrattoEAssocia()
         File.WriteAllText(Path.Combine(Estratti, "E1.EMP"), Testo("0|15032024|T1|D040|0220|", "6|DITTA|1|BIANCHI ANNA|BNCNNA65B41G224Y|", "6|PARTICELLA|0220|125|"))
         Dim f As Form1 = Principale(Testo(Zero, Nove, "6|<EMP>E1.EMP|", "6|<TIT>ROSSI  MARIO|", "6|<TIT>VERDI LUCA|"))
         f.ModificaDirettaToolStripMenuItem.PerformClick()
@@ -162,7 +162,7 @@ Public Class PregeoTests
     End Sub
 
     <Fact>
-    Public Sub C24_RelazioneTecnica_SalvaRigheSeiEAnnullaLasciaIlLibretto()
+    Public Sub RelazioneTecnica_SalvaRigheSeiEAnnullaLasciaIlLibretto()
         Dim f As Form1 = Principale(Testo(Zero, Nove, Rilievo, "6|***** Relazione Tecnica *****|", "6|Prima riga, già fatta.|", "8|201|1000.000|2000.000||"))
         Dim Letto As String = Nothing
         ConDialogo(Of Relazione_Tecnica)(Sub() f.ToolStripButton25.PerformClick(),
@@ -184,7 +184,7 @@ Public Class PregeoTests
     End Sub
 
     <Fact>
-    Public Sub C28_Archivi_DitteParticelleDaEstrattiEApri()
+    Public Sub Archivi_DitteParticelleDaEstrattiEApri()
         Const Ditta As String = "6|DITTA|1|ROSSI MARIO|RSSMRA60A01G224X|"
         Dim Risorse As String = Path.Combine(Cartella, "risorse")
         ' A row 0 that stops before the foglio names no archive: nothing is archived.
@@ -224,7 +224,7 @@ Public Class PregeoTests
     End Sub
 
     <Fact>
-    Public Sub C30_ProgrammiDiUtilita_AvvianoIlLoroProgramma()
+    Public Sub ProgrammiDiUtilita_AvvianoIlLoroProgramma()
         Raggiungibili("OK_TAFMIS.EXE", "OK_Monografie.EXE", "OK_OmniaGeo.EXE", "OK_AutoTipologie.EXE")
         Dim f As Form1 = Principale(Testo(Zero, Nove))
         ' One after the other: the stand-ins write the same log.
