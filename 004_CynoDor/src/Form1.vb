@@ -1,6 +1,6 @@
-Imports System.IO ' Import necessary library for file handling
-Imports System.Security.Cryptography ' Import necessary library for encryption
-Imports System.Text ' Import necessary library for text manipulation
+Imports System.IO
+Imports System.Security.Cryptography
+Imports System.Text
 Imports System.IO.Compression
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
@@ -20,10 +20,6 @@ Partial Public Class Form1
     Friend WithEvents ToolStripMenuItem11 As Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem3 As Windows.Forms.ToolStripMenuItem
 
-    ''' <summary>
-    ''' This is a plain public field that the designer does not manage, so it starts as Nothing
-    ''' rather than an empty string until something assigns it. Any code in the program holding the
-    ''' form can overwrite it, so readers must allow for Nothing and for changes made elsewhere.
-    ''' </summary>
+    ''' <summary>The PF name that UniformaNomePF completes with the foglio and the comune.</summary>
     Public NomePF1 As String
 End Class
