@@ -13,7 +13,7 @@ Public Module DisegnoDXF
     Public Function EntitaDXF(Righe As IList(Of String)) As List(Of String())
         Dim Codici() As Integer = {0, 8, 10, 20, 30, 11, 21, 1}
         Dim Entita As New List(Of String())
-        Dim Sezione As String = "", Nome As Boolean = False, Trovata As Boolean = False
+        Dim Sezione As String = "", SegueNome As Boolean = False, Trovata As Boolean = False
         Dim Corrente() As String = Nothing
         Dim I As Integer
         For I = 0 To Righe.Count - 2 Step 2
@@ -22,15 +22,15 @@ Public Module DisegnoDXF
             Dim Valore As String = Trim(Righe(I + 1))
             If Codice = 0 Then
                 Corrente = Nothing
-                Nome = (Valore = "SECTION")
+                SegueNome = (Valore = "SECTION")
                 If Valore = "ENDSEC" Then Sezione = ""
                 If Sezione = "ENTITIES" Then
                     Corrente = {Valore, "", "", "", "", "", "", ""}
                     Entita.Add(Corrente)
                 End If
-            ElseIf Codice = 2 And Nome Then
+            ElseIf Codice = 2 And SegueNome Then
                 Sezione = Valore
-                Nome = False
+                SegueNome = False
                 If Sezione = "ENTITIES" Then Trovata = True
             ElseIf Corrente IsNot Nothing Then
                 Dim K As Integer = Array.IndexOf(Codici, Codice)
